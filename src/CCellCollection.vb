@@ -1,0 +1,43 @@
+Public Class CCellCollection : Inherits CollectionBase
+#Region "Fields"
+    Private _strModuleName As String = "CCellCollection"
+#End Region
+#Region "Methods"
+    Public Sub Add(ByVal Cell As CCell)
+        Try
+            List.Add(Cell)
+        Catch exn As Exception
+            MExceptionHandler.HandleException(_strModuleName, exn, 0)
+        End Try
+    End Sub
+    ''' <summary>
+    ''' An out-of-range index shows a message box and removes nothing instead of throwing.
+    ''' </summary>
+    Public Sub Remove(ByVal index As Integer)
+        Try
+            If index > Count - 1 Or index < 0 Then
+                MessageBox.Show("Index not valid!")
+            Else
+                List.RemoveAt(index)
+            End If
+        Catch exn As Exception
+            MExceptionHandler.HandleException(_strModuleName, exn, 0)
+        End Try
+    End Sub
+#End Region
+#Region "Properties"
+    ''' <summary>
+    ''' If the lookup fails, the handler runs and the getter falls through, so the caller receives
+    ''' Nothing.
+    ''' </summary>
+    Default Public ReadOnly Property Item(ByVal index As Integer) As CCell
+        Get
+            Try
+                Return CType(List.Item(index), CCell)
+            Catch exn As Exception
+                MExceptionHandler.HandleException(_strModuleName, exn, 0)
+            End Try
+        End Get
+    End Property
+#End Region
+End Class
