@@ -4,11 +4,6 @@ Imports DevComponents.DotNetBar
 Partial Friend Class FWorkspace
     Inherits System.Windows.Forms.Form
 
-	Public ActiveActivity As Object
-	Public Activities As CActivityCollection
-	Public LoadingActivity As Boolean
-	Public LoadingSavedActivity As Boolean
-	Public BlockToolbarEvents As Boolean
 
 	''' <summary>
 	''' Opens an activity that was previously saved to a file
