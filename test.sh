@@ -2,10 +2,20 @@
 # Builds the program, the stand-ins in stubs/ and the tests, then runs the tests under Mono and Xvfb.
 set -euo pipefail
 here=$(cd "$(dirname "$0")" && pwd)
-dotnet build "$here/tests/ElriRix.Tests.vbproj" -nologo -v q
+dotnet build "$here/tests/ElriRix.Tests.vbproj" -nologo -v q -clp:ErrorsOnly
 runner=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
+"$here/printer.sh"
 settings=$(mktemp -d)
 trap 'rm -rf "$settings"' EXIT
 export MONO_IOMAP=all XDG_CONFIG_HOME="$settings"
-xvfb-run -a -s "-screen 0 1280x1024x24" \
-  mono "$runner" "$here/tests/bin/Debug/net48/ElriRix.Tests.dll" -parallel none -noshadow "$@"
+run() {
+  xvfb-run -a -s "-screen 0 1280x1024x24" \
+    mono "$runner" "$here/tests/bin/Debug/net48/ElriRix.Tests.dll" -parallel none -noshadow "$@"
+}
+if [ $# -gt 0 ]; then run "$@"; exit; fi
+# Starting and exiting the program take a program run each; the other tests share one.
+status=0
+run -noclass ElriRix.Tests.StartTests -noclass ElriRix.Tests.ExitTests || status=1
+run -class ElriRix.Tests.StartTests || status=1
+run -class ElriRix.Tests.ExitTests || status=1
+exit $status

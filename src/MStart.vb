@@ -19,12 +19,12 @@ Module MStart
             Dim strTemp As String = ""
             Dim strAppName As String = ""
             ' Arguments are rejoined with single spaces, so an unquoted path split at spaces comes
-            ' back whole, with a trailing space.
+            ' back whole; the trailing space is trimmed, since a path on Linux keeps it.
             For Each strTemp In args
                 strAppName &= strTemp & " "
             Next
             If strAppName.Trim <> "" Then
-                MGlobalVariables.[Global].OpenWithFilePath = strAppName
+                MGlobalVariables.[Global].OpenWithFilePath = strAppName.TrimEnd()
             End If
             frmSplash = New FSplash()
             ' Refresh paints the splash now, because no message loop runs until Application.Run.

@@ -2,20 +2,23 @@ Imports System.Threading
 Imports ElriRix
 
 ''' <summary>
-''' Runs the program on one STA thread as MStart.Main does (splash, then Application.Run of the
-''' workspace), with NoPrinterInstalled set, and lets the tests work on that thread. Any FExceptions
-''' report that opens is closed and fails the step that raised it; other modal dialogs are closed
-''' by the handler a test sets, or else at once.
+''' Starts the program once a test run through its own MStart.Main, on one STA thread, and lets the
+''' tests work on that thread. Any FExceptions report that opens is closed and fails the step that
+''' raised it; other modal dialogs go to the handlers a test queued, in turn, or are closed.
 ''' </summary>
 Friend NotInheritable Class Program
     Private Shared _objReady As ManualResetEvent
-    Private Shared _objTimer As System.Windows.Forms.Timer
     Private Shared _objThread As Thread
+    Private Shared _objTimer As System.Windows.Forms.Timer
     Private Shared ReadOnly _colReports As New List(Of String)
     Private Shared ReadOnly _colSeenDialogs As New List(Of String)
+    Private Shared ReadOnly _colHandled As New HashSet(Of Form)
 
-    ''' <summary>Called with each modal dialog other than an error report; it must close it.</summary>
-    Public Shared DialogHandler As Action(Of Form)
+    ''' <summary>The command line the program is started with, when a test sets it first.</summary>
+    Public Shared Arguments As String() = {}
+
+    ''' <summary>Called in turn with each modal dialog other than an error report; each must close it.</summary>
+    Public Shared ReadOnly Dialogs As New Queue(Of Action(Of Form))
 
     Public Shared ReadOnly Property Workspace As FWorkspace
         Get
@@ -38,41 +41,43 @@ Friend NotInheritable Class Program
     End Sub
 
     Private Shared Sub RunProgram()
-        MGlobalVariables.[Global].NoPrinterInstalled = True
-        MStart.frmSplash = New FSplash()
-        MStart.frmSplash.Show()
         _objTimer = New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler _objTimer.Tick, AddressOf CloseDialogs
         _objTimer.Start()
         AddHandler MStart.Workspace.Shown, Sub(sender As Object, e As EventArgs) _objReady.Set()
-        Application.Run(MStart.Workspace)
+        MStart.Main(Arguments)
     End Sub
 
     Private Shared Sub CloseDialogs(ByVal sender As Object, ByVal e As EventArgs)
         For Each objForm As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not objForm.Modal OrElse Not objForm.Visible Then Continue For
+            If Not objForm.Modal OrElse Not objForm.Visible OrElse _colHandled.Contains(objForm) Then Continue For
+            _colHandled.Add(objForm)
             Dim objReport As FExceptions = TryCast(objForm, FExceptions)
             If objReport IsNot Nothing Then
                 _colReports.Add(objReport.txtException.Text)
                 objReport.Close()
             Else
                 _colSeenDialogs.Add(objForm.GetType().Name & ": " & objForm.Text)
-                Dim objHandler As Action(Of Form) = DialogHandler
-                DialogHandler = Nothing
-                If objHandler IsNot Nothing Then objHandler(objForm) Else objForm.Close()
+                If Dialogs.Count > 0 Then Dialogs.Dequeue()(objForm) Else objForm.Close()
             End If
         Next
     End Sub
 
-    ''' <summary>Runs a step on the program's thread; fails when an error report opened during it.</summary>
-    Public Shared Sub Run(ByVal objStep As Action)
+    ''' <summary>Runs a step on the program's thread and returns the error reports it raised.</summary>
+    Public Shared Function RunForReports(ByVal objStep As Action) As List(Of String)
         Dim objWorkspace As FWorkspace = Workspace
         _colReports.Clear()
         objWorkspace.Invoke(Sub()
                                 objStep()
                                 Application.DoEvents()
                             End Sub)
-        If _colReports.Count > 0 Then Throw New Xunit.Sdk.XunitException("Error report: " & String.Join(vbLf, _colReports))
+        Return New List(Of String)(_colReports)
+    End Function
+
+    ''' <summary>Runs a step on the program's thread; fails when an error report opened during it.</summary>
+    Public Shared Sub Run(ByVal objStep As Action)
+        Dim colReports As List(Of String) = RunForReports(objStep)
+        If colReports.Count > 0 Then Throw New Xunit.Sdk.XunitException("Error report: " & String.Join(vbLf, colReports))
     End Sub
 
     Public Shared Function Run(Of T)(ByVal objStep As Func(Of T)) As T
@@ -81,13 +86,7 @@ Friend NotInheritable Class Program
         Return objResult
     End Function
 
-    Friend Shared Sub [Exit]()
-        If _objReady Is Nothing Then Exit Sub
-        Run(Sub() CallWorkspace("DotNetBarManager_ItemClick", MStart.Workspace.DotNetBarManager.Items("bExit"), EventArgs.Empty))
-        _objThread.Join(10000)
-    End Sub
-
-    ''' <summary>The dialogs closed since the last call, by type and caption.</summary>
+    ''' <summary>The dialogs shown since the last call, by type and caption.</summary>
     Public Shared Function TakeSeenDialogs() As List(Of String)
         Dim colSeen As New List(Of String)(_colSeenDialogs)
         _colSeenDialogs.Clear()
@@ -96,7 +95,55 @@ Friend NotInheritable Class Program
 
     ''' <summary>Calls a private member of the workspace, as its own menus and handlers do.</summary>
     Public Shared Function CallWorkspace(ByVal strName As String, ParamArray args() As Object) As Object
-        Return GetType(FWorkspace).GetMethod(strName, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(Workspace, args)
+        Return CallPrivate(Workspace, strName, args)
+    End Function
+
+    Public Shared Function CallPrivate(ByVal objTarget As Object, ByVal strName As String, ParamArray args() As Object) As Object
+        Return objTarget.GetType().GetMethod(strName, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(objTarget, args)
+    End Function
+
+    ''' <summary>File > Exit, then waits for the program to end; no DoEvents may take the quit message.</summary>
+    Public Shared Sub [Exit]()
+        If _objReady Is Nothing OrElse Not _objThread.IsAlive Then Exit Sub
+        MStart.Workspace.BeginInvoke(New Action(Sub() CallPrivate(FindItem("bExit"), "OnClick", EventArgs.Empty)))
+        _objThread.Join(10000)
+    End Sub
+
+    ''' <summary>A dialog handler that types a path into a file dialog and presses its Open or Save button.</summary>
+    Public Shared Function AnswerFileDialog(ByVal strPath As String) As Action(Of Form)
+        Return Sub(objForm As Form)
+                   For Each objCombo As ComboBox In objForm.Controls.OfType(Of ComboBox)()
+                       If objCombo.GetType() Is GetType(ComboBox) AndAlso Not objCombo.Text.Contains("(*.") Then objCombo.Text = strPath
+                   Next
+                   objForm.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+               End Sub
+    End Function
+
+    Public Shared Sub PressButton(ByVal objForm As Form, ByVal strText As String)
+        objForm.Controls.OfType(Of Button)().Concat(objForm.Controls.OfType(Of Control)().SelectMany(Function(c) c.Controls.OfType(Of Button)())).First(Function(b) b.Text.Replace("&", "") = strText).PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Puts a program of that name first on the PATH that only writes its arguments to a log, and
+    ''' returns the log's path: it stands in for the browser opener or the help viewer.
+    ''' </summary>
+    Public Shared Function RecordCommand(ByVal strCommand As String) As String
+        Dim strFolder As String = IO.Path.Combine(IO.Path.GetTempPath(), "elririx-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(strFolder)
+        Dim strLog As String = IO.Path.Combine(strFolder, strCommand & ".log")
+        Dim strProgram As String = IO.Path.Combine(strFolder, strCommand)
+        IO.File.WriteAllText(strProgram, "#!/bin/sh" & vbLf & "echo ""$@"" >> '" & strLog & "'" & vbLf)
+        Process.Start("chmod", "+x """ & strProgram & """").WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", strFolder & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Return strLog
+    End Function
+
+    Public Shared Function WaitForFile(ByVal strPath As String) As String
+        For intTry As Integer = 1 To 100
+            If IO.File.Exists(strPath) AndAlso New IO.FileInfo(strPath).Length > 0 Then Return IO.File.ReadAllText(strPath)
+            Thread.Sleep(100)
+        Next
+        Return ""
     End Function
 End Class
 
@@ -113,3 +160,102 @@ Public Class ProgramExit
         Program.Exit()
     End Sub
 End Class
+
+''' <summary>What a user does with the mouse and keyboard, done on the program's own controls.</summary>
+Friend Module UserActions
+
+    ''' <summary>Selects the Activities tree node and presses Enter on it.</summary>
+    Public Function OpenFromTree(ByVal strNode As String) As CActivity
+        Program.Run(Sub()
+                        Dim objTree As TreeView = Program.Workspace.trviewActivities
+                        objTree.SelectedNode = FindNode(objTree.Nodes, strNode)
+                        Program.CallWorkspace("trviewActivities_KeyPress", objTree, New KeyPressEventArgs(ChrW(Keys.Enter)))
+                    End Sub)
+        Return ActiveActivity()
+    End Function
+
+    Private Function FindNode(ByVal colNodes As TreeNodeCollection, ByVal strText As String) As TreeNode
+        For Each objNode As TreeNode In colNodes
+            If objNode.Text = strText Then Return objNode
+            Dim objFound As TreeNode = FindNode(objNode.Nodes, strText)
+            If objFound IsNot Nothing Then Return objFound
+        Next
+        Return Nothing
+    End Function
+
+    Public Function ActiveActivity() As CActivity
+        Return CType(Program.Workspace.ActiveActivity, CActivity)
+    End Function
+
+    ''' <summary>Clicks the toolbar button, or else the menu entry, of that name, which must be enabled.</summary>
+    Public Sub ClickItem(ByVal strName As String)
+        Program.Run(Sub()
+                        Dim objItem As ToolStripItem = FindItem(strName)
+                        Assert.True(objItem.Enabled, strName & " is disabled")
+                        Program.CallPrivate(objItem, "OnClick", EventArgs.Empty)
+                    End Sub)
+    End Sub
+
+    ''' <summary>Clicks a button, check box or link of a panel or dialog.</summary>
+    Public Sub ClickControl(ByVal objControl As Control)
+        Program.CallPrivate(objControl, "OnClick", EventArgs.Empty)
+    End Sub
+
+    Public Function FindItem(ByVal strName As String) As ToolStripItem
+        For Each objStrip As ToolStrip In Program.Workspace.barTopDockSite.Controls.OfType(Of ToolStrip)().Reverse()
+            Dim objFound As ToolStripItem = FindIn(objStrip.Items, strName)
+            If objFound IsNot Nothing Then Return objFound
+        Next
+        Return Nothing
+    End Function
+
+    Private Function FindIn(ByVal colItems As ToolStripItemCollection, ByVal strName As String) As ToolStripItem
+        For Each objItem As ToolStripItem In colItems
+            If objItem.Name = strName Then Return objItem
+            Dim objDropDown As ToolStripDropDownItem = TryCast(objItem, ToolStripDropDownItem)
+            If objDropDown IsNot Nothing Then
+                Dim objFound As ToolStripItem = FindIn(objDropDown.DropDownItems, strName)
+                If objFound IsNot Nothing Then Return objFound
+            End If
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>Presses keys in the main window.</summary>
+    Public Sub PressKeys(ByVal eKeys As Keys)
+        Program.Run(Sub() Program.CallPrivate(Program.Workspace, "OnKeyDown", New KeyEventArgs(eKeys)))
+    End Sub
+
+    ''' <summary>Picks a value in a toolbar list as a user does.</summary>
+    Public Sub PickInList(ByVal strName As String, ByVal strValue As String)
+        Program.Run(Sub()
+                        Dim objCombo As ComboBox = CType(FindItem(strName), ToolStripComboBox).ComboBox
+                        objCombo.SelectedItem = strValue
+                        Program.CallPrivate(objCombo, "OnSelectionChangeCommitted", EventArgs.Empty)
+                    End Sub)
+    End Sub
+
+    ''' <summary>The texts of the cells of one page's first table.</summary>
+    Public Function PageTexts(ByVal objActivity As CActivity, ByVal intPage As Integer, Optional ByVal intTable As Integer = 0) As List(Of String)
+        Dim colCells As New List(Of String)
+        For Each objCell As CCell In objActivity.Document.Pages(intPage).Tables(intTable).Cells
+            colCells.Add(objCell.Text)
+        Next
+        Return colCells
+    End Function
+
+    ''' <summary>The cells of a card below the B I N G O captions.</summary>
+    Public Function CardCells(ByVal objActivity As CActivity, Optional ByVal intPage As Integer = 0) As List(Of String)
+        Return PageTexts(objActivity, intPage).Skip(5).ToList()
+    End Function
+
+    ''' <summary>The call sheet's lines below the captions, the first call sheet after the cards.</summary>
+    Public Function CallLines(ByVal objActivity As CActivity) As List(Of String)
+        Dim intFirstCall As Integer = 0
+        While objActivity.Document.Pages(intFirstCall).PageType <> "callpage"
+            intFirstCall += 1
+        End While
+        Return PageTexts(objActivity, intFirstCall).Skip(5).Where(Function(s) s <> "").ToList()
+    End Function
+
+End Module

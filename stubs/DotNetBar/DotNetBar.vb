@@ -406,7 +406,7 @@ Namespace DevComponents.DotNetBar
         Friend Overridable Sub ApplyState()
             If HostItem Is Nothing Then Exit Sub
             HostItem.Text = _strText
-            HostItem.ToolTipText = If(_strTooltip = "", _strText, _strTooltip)
+            HostItem.ToolTipText = _strTooltip
             HostItem.Enabled = _blnEnabled
         End Sub
     End Class
