@@ -286,9 +286,9 @@ Public Class CStartPage
 
         Try
             Dim strURL As String = "http://www.northwindlearning.example"
-            ' Process.Start passes the URL to the shell, which opens the default browser.
+            ' OpenLink passes the URL to the system's opener, which opens the default browser.
             ' Failures, such as no registered handler, are caught below.
-            Process.Start(strURL)
+            OpenLink(strURL)
         Catch ex As Exception
             HandleException(_strModuleName, ex, 0)
         End Try
@@ -299,7 +299,7 @@ Public Class CStartPage
 
         Try
             Dim strURL As String = "http://www.northwindlearning.example/forums"
-            Process.Start(strURL)
+            OpenLink(strURL)
         Catch ex As Exception
             HandleException(_strModuleName, ex, 0)
         End Try
@@ -311,7 +311,7 @@ Public Class CStartPage
         Try
             ' Workspace is passed as the parent control of the help window. The path is rebuilt
             ' from StartupPath on every click.
-            Help.ShowHelp(Workspace, Application.StartupPath & _strHelpFile, HelpNavigator.TableOfContents)
+            ShowHelpFile(Workspace, Application.StartupPath & _strHelpFile, HelpNavigator.TableOfContents)
         Catch ex As Exception
             HandleException(_strModuleName, ex, 0)
         End Try
@@ -321,7 +321,7 @@ Public Class CStartPage
     Private Sub lnklblHelpIndex_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lnklblHelpIndex.Click
 
         Try
-            Help.ShowHelp(Workspace, Application.StartupPath & _strHelpFile, HelpNavigator.Index)
+            ShowHelpFile(Workspace, Application.StartupPath & _strHelpFile, HelpNavigator.Index)
         Catch ex As Exception
             HandleException(_strModuleName, ex, 0)
         End Try
@@ -332,7 +332,7 @@ Public Class CStartPage
 
         Try
             ' An empty parameter opens the search pane with no search term filled in.
-            Help.ShowHelp(Workspace, Application.StartupPath & _strHelpFile, HelpNavigator.Find, "")
+            ShowHelpFile(Workspace, Application.StartupPath & _strHelpFile, HelpNavigator.Find, "")
         Catch ex As Exception
             HandleException(_strModuleName, ex, 0)
         End Try
@@ -343,7 +343,7 @@ Public Class CStartPage
 
         Try
             Dim strURL As String = "http://www.northwindlearning.example/bingo.htm"
-            Process.Start(strURL)
+            OpenLink(strURL)
         Catch ex As Exception
             HandleException(_strModuleName, ex, 0)
         End Try
@@ -355,8 +355,8 @@ Public Class CStartPage
         Try
             Dim strMailTo As String = "mailto:support@northwindlearning.example"
             ' The shell opens the default mail client for the mailto address. If no client is
-            ' registered, Process.Start throws and the error goes to HandleException.
-            Process.Start(strMailTo)
+            ' registered, OpenLink throws and the error goes to HandleException.
+            OpenLink(strMailTo)
         Catch ex As Exception
             HandleException(_strModuleName, ex, 0)
         End Try

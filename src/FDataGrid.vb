@@ -520,7 +520,7 @@ Public Class FDataGrid
     Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
         Try
             ' The help file is expected beside the executable.
-            System.Windows.Forms.Help.ShowHelp(Me, Application.StartupPath & "\SchoolhouseBingo.chm", HelpNavigator.Topic, "/html/Content Editor.htm")
+            ShowHelpFile(Me, Application.StartupPath & "\SchoolhouseBingo.chm", HelpNavigator.Topic, "/html/Content Editor.htm")
         Catch ex As Exception
             HandleException(Me.Name, ex, 0)
         End Try

@@ -56,7 +56,7 @@ Public Class FOptions
     Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
         ' Failures opening the help file go to the handler instead of escaping the click.
         Try
-            Help.ShowHelp(Me, Application.StartupPath & "\SchoolhouseBingo.chm", HelpNavigator.Topic, "/html/Tools - Options.htm")
+            ShowHelpFile(Me, Application.StartupPath & "\SchoolhouseBingo.chm", HelpNavigator.Topic, "/html/Tools - Options.htm")
         Catch oExcept As Exception
             MExceptionHandler.HandleException(Me.Name, oExcept, 0)
         End Try

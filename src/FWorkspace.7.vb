@@ -63,12 +63,12 @@ Partial Friend Class FWorkspace
                 Case "bOptions" : OptionsDialog()
                 ' HelpFile is appended straight to StartupPath, so it has to begin with a path
                 ' separator.
-                Case "bHelpContents" : Help.ShowHelp(Me, System.Windows.Forms.Application.StartupPath + HelpFile, HelpNavigator.TableOfContents)
-                Case "bHelpIndex" : Help.ShowHelp(Me, System.Windows.Forms.Application.StartupPath + HelpFile, HelpNavigator.Index)
-                Case "bHelpSearch" : Help.ShowHelp(Me, System.Windows.Forms.Application.StartupPath + HelpFile, HelpNavigator.Find, "")
+                Case "bHelpContents" : ShowHelpFile(Me, System.Windows.Forms.Application.StartupPath + HelpFile, HelpNavigator.TableOfContents)
+                Case "bHelpIndex" : ShowHelpFile(Me, System.Windows.Forms.Application.StartupPath + HelpFile, HelpNavigator.Index)
+                Case "bHelpSearch" : ShowHelpFile(Me, System.Windows.Forms.Application.StartupPath + HelpFile, HelpNavigator.Find, "")
                 Case "bStartPage" : ShowStartPage()
-                Case "bOnline" : System.Diagnostics.Process.Start("http://www.vendor.example")
-                Case "bForums" : System.Diagnostics.Process.Start("http://www.vendor.example/forums")
+                Case "bOnline" : OpenLink("http://www.vendor.example")
+                Case "bForums" : OpenLink("http://www.vendor.example/forums")
                 Case "bAbout" : ShowAbout()
             End Select
         Catch ex As Exception

@@ -59,6 +59,30 @@ Module MUtilities
     blnTimeElapsed = True
   End Sub
 
+  ''' <summary>
+  ''' Asks the system's browser or mail program to open a web or mail link. Mono on Linux no longer
+  ''' hands a link given to Process.Start on to xdg-open, so there the link goes to xdg-open itself.
+  ''' </summary>
+  Friend Sub OpenLink(ByVal strLink As String)
+    If Environment.OSVersion.Platform = PlatformID.Unix Then
+      Process.Start("xdg-open", strLink)
+    Else
+      Process.Start(strLink)
+    End If
+  End Sub
+
+  ''' <summary>
+  ''' Shows the help file in the help viewer. Mono's Help.ShowHelp does nothing when given a
+  ''' HelpNavigator, so on Linux the file itself goes to the viewer, whatever the navigator.
+  ''' </summary>
+  Friend Sub ShowHelpFile(ByVal objParent As Control, ByVal strFile As String, ByVal eNavigator As HelpNavigator, Optional ByVal objParameter As Object = Nothing)
+    If Environment.OSVersion.Platform = PlatformID.Unix Then
+      Help.ShowHelp(objParent, strFile)
+    Else
+      Help.ShowHelp(objParent, strFile, eNavigator, objParameter)
+    End If
+  End Sub
+
   <Runtime.InteropServices.DllImport("msvcr71.dll", CallingConvention:=Runtime.InteropServices.CallingConvention.Cdecl)> _
   Public Function _controlfp(ByVal n As Integer, _
                              ByVal mask As Integer) _

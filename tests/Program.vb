@@ -67,10 +67,12 @@ Friend NotInheritable Class Program
     Public Shared Function RunForReports(ByVal objStep As Action) As List(Of String)
         Dim objWorkspace As FWorkspace = Workspace
         _colReports.Clear()
-        objWorkspace.Invoke(Sub()
-                                objStep()
-                                Application.DoEvents()
-                            End Sub)
+        Dim objResult As IAsyncResult = objWorkspace.BeginInvoke(Sub()
+                                                                     objStep()
+                                                                     Application.DoEvents()
+                                                                 End Sub)
+        If Not objResult.AsyncWaitHandle.WaitOne(60000) Then Throw New TimeoutException("The step did not end; a dialog may still be open: " & String.Join(", ", _colSeenDialogs))
+        objWorkspace.EndInvoke(objResult)
         Return New List(Of String)(_colReports)
     End Function
 
@@ -194,6 +196,11 @@ Friend Module UserActions
                         Assert.True(objItem.Enabled, strName & " is disabled")
                         Program.CallPrivate(objItem, "OnClick", EventArgs.Empty)
                     End Sub)
+    End Sub
+
+    ''' <summary>Clicks a tab, status bar field or toolbar item.</summary>
+    Public Sub ClickToolItem(ByVal objItem As ToolStripItem)
+        Program.CallPrivate(objItem, "OnClick", EventArgs.Empty)
     End Sub
 
     ''' <summary>Clicks a button, check box or link of a panel or dialog.</summary>
