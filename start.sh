@@ -7,5 +7,9 @@ here=$(cd "$(dirname "$0")" && pwd)
 exe="$here/src/bin/Debug/net48/ElriRix.exe"
 [ -f "$exe" ] || dotnet build "$here/src/ElriRix.vbproj" -nologo -v q >&2
 "$here/printer.sh"
-export MONO_IOMAP=all MONO_HELP_VIEWER=xchm
+# A US locale where none, or only the C locale, is set: the page setup code converts margins for
+# metric regions as
+# Windows needed, which Mono's own page setup dialog already does.
+case "${LANG:-C}" in C|C.*|POSIX) LANG=en_US.UTF-8 ;; esac
+export LANG MONO_IOMAP=all MONO_HELP_VIEWER=xchm
 exec mono "$exe" "$@"

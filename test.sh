@@ -7,7 +7,8 @@ runner=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.
 "$here/printer.sh"
 settings=$(mktemp -d)
 trap 'rm -rf "$settings"' EXIT
-export MONO_IOMAP=all XDG_CONFIG_HOME="$settings"
+case "${LANG:-C}" in C|C.*|POSIX) LANG=en_US.UTF-8 ;; esac
+export LANG MONO_IOMAP=all XDG_CONFIG_HOME="$settings"
 run() {
   xvfb-run -a -s "-screen 0 1280x1024x24" \
     mono "$runner" "$here/tests/bin/Debug/net48/ElriRix.Tests.dll" -parallel none -noshadow "$@"

@@ -183,6 +183,8 @@ Public Class CActivityData
                 intFontColor = Integer.Parse(CallPageLineColor)
                 .Document.CallPageLineColor = Color.FromArgb(intFontColor)
 
+                .Document.CallPageLineWidth = CallPageLineWidth
+
                 'get zoom and page number settings
                 .Document.Zoom = Zoom
                 .Controls.txtNumberOfPages.Text = NumberOfCardPages

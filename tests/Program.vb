@@ -52,6 +52,8 @@ Friend NotInheritable Class Program
         For Each objForm As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not objForm.Modal OrElse Not objForm.Visible OrElse _colHandled.Contains(objForm) Then Continue For
             _colHandled.Add(objForm)
+            ' A common dialog shows the same form each time it opens.
+            AddHandler objForm.FormClosed, Sub(s As Object, ev As FormClosedEventArgs) _colHandled.Remove(CType(s, Form))
             Dim objReport As FExceptions = TryCast(objForm, FExceptions)
             If objReport IsNot Nothing Then
                 _colReports.Add(objReport.txtException.Text)
