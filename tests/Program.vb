@@ -60,7 +60,16 @@ Friend NotInheritable Class Program
                 objReport.Close()
             Else
                 _colSeenDialogs.Add(objForm.GetType().Name & ": " & objForm.Text)
-                If Dialogs.Count > 0 Then Dialogs.Dequeue()(objForm) Else objForm.Close()
+                Dim objHandler As Action(Of Form) = If(Dialogs.Count > 0, Dialogs.Dequeue(), Sub(f As Form) f.Close())
+                ' Posted rather than run here, so that the timer serves the dialogs the handler opens.
+                objForm.BeginInvoke(New Action(Sub()
+                                                   Try
+                                                       objHandler(objForm)
+                                                   Catch ex As Exception
+                                                       _colReports.Add("The test's dialog handler failed: " & ex.ToString())
+                                                       objForm.Close()
+                                                   End Try
+                                               End Sub))
             End If
         Next
     End Sub
