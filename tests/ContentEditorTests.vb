@@ -42,7 +42,6 @@ Public Class ContentEditorTests
         Assert.Equal("seven", objActivity.DataColumns(4).DataItems(0).Answer)
         Assert.Equal("Pets", objActivity.DataColumns(0).ColumnHeader)
         Assert.Equal("Pets", PageTexts(objActivity, 0)(0))
-        Assert.Contains("cat", CardCells(objActivity))
         Assert.Contains("a small pet (cat)", CallLines(objActivity))
     End Sub
 

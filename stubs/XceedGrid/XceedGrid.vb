@@ -552,9 +552,10 @@ Namespace Xceed.Grid
         End Function
 
         Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
-            MyBase.OnCellBeginEdit(e)
             Dim objCell As DataCell = _objGrid.CellAt(e.RowIndex, e.ColumnIndex)
-            If objCell IsNot Nothing Then objCell.OnEnteringEdit()
+            e.Cancel = objCell IsNot Nothing AndAlso objCell.ReadOnly
+            MyBase.OnCellBeginEdit(e)
+            If objCell IsNot Nothing AndAlso Not e.Cancel Then objCell.OnEnteringEdit()
         End Sub
 
         Protected Overrides Sub OnCellEndEdit(ByVal e As DataGridViewCellEventArgs)
