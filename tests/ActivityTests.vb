@@ -89,7 +89,7 @@ Public Class ActivityTests
             Dim objActivity As CActivity = OpenFromTree(objModule.Key)
             Dim colPairs As New HashSet(Of String)
             Program.Run(Sub()
-                            For intRun As Integer = 1 To 40
+                            For intRun As Integer = 1 To 150
                                 objModule.Value.Invoke()
                                 For Each objItem In MVocabData.VocabData
                                     colPairs.Add(objItem.Question & " (" & objItem.Answer & ")")
