@@ -28,8 +28,10 @@ Module MStart
             End If
             frmSplash = New FSplash()
             ' Refresh paints the splash now, because no message loop runs until Application.Run.
+            ' Under Mono the window shows only once its events are handled, which DoEvents does.
             frmSplash.Show()
             frmSplash.Refresh()
+            Application.DoEvents()
             Threading.Thread.Sleep(1000)
             Application.Run(Workspace)
         Catch exn As Exception
