@@ -492,11 +492,9 @@ Namespace Xceed.Grid
             End Get
         End Property
 
-        ''' <summary>The data rows in the order they are shown.</summary>
+        ''' <summary>The data rows in the order they are shown, which is the order they were added in.</summary>
         Public Function GetSortedDataRows(ByVal recursive As Boolean) As Collections.ReadOnlyDataRowList
-            Dim colRows As New List(Of DataRow)(DataRows.Rows)
-            colRows.Sort(Function(a, b) a.Index.CompareTo(b.Index))
-            Return New Collections.ReadOnlyDataRowList(colRows)
+            Return New Collections.ReadOnlyDataRowList(New List(Of DataRow)(DataRows.Rows))
         End Function
 
         Friend Sub ColumnAdded(ByVal objColumn As Column, ByVal intIndex As Integer)
