@@ -9,9 +9,10 @@ settings=$(mktemp -d)
 trap 'rm -rf "$settings"' EXIT
 case "${LANG:-C}" in C|C.*|POSIX) LANG=en_US.UTF-8 ;; esac
 export LANG MONO_IOMAP=all XDG_CONFIG_HOME="$settings"
+summary="$settings/summary"
 run() {
   xvfb-run -a -s "-screen 0 1280x1024x24" \
-    mono "$runner" "$here/tests/bin/Debug/net48/ElriRix.Tests.dll" -parallel none -noshadow "$@"
+    mono "$runner" "$here/tests/bin/Debug/net48/ElriRix.Tests.dll" -parallel none -noshadow "$@" | tee -a "$summary"
 }
 if [ $# -gt 0 ]; then run "$@"; exit; fi
 # Starting and exiting the program take a program run each; the other tests share one.
@@ -19,4 +20,6 @@ status=0
 run -noclass ElriRix.Tests.StartTests -noclass ElriRix.Tests.ExitTests || status=1
 run -class ElriRix.Tests.StartTests || status=1
 run -class ElriRix.Tests.ExitTests || status=1
+awk -F'[:,] *' '/Total: [0-9]+, Errors/ { t += $2; e += $4; f += $6; s += $8 }
+  END { printf "tests: %d passed, %d failed, %d skipped\n", t - e - f - s, e + f, s }' "$summary"
 exit $status

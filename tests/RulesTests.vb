@@ -25,10 +25,10 @@ Public Class RulesTests
     <Fact>
     Public Sub NumberGeneratorsDrawDistinctValuesInRangeAndShuffleWholly()
         Dim objNumbers As New CNumberGenerator
-        objNumbers.GetNumbers(15, 1, 16)
+        objNumbers.GetNumbers(20, 1, 101)
         Dim colValues As List(Of Long) = objNumbers.Numbers.Cast(Of CNumber).Select(Function(n) CLng(n.Number1)).ToList()
-        Assert.Equal(15, colValues.Distinct().Count())
-        Assert.All(colValues, Sub(v) Assert.InRange(v, 1L, 15L))
+        Assert.Equal(20, colValues.Distinct().Count())
+        Assert.All(colValues, Sub(v) Assert.InRange(v, 1L, 100L))
 
         Dim intShuffled(10) As Integer
         intShuffled(10) = -7
