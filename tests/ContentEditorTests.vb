@@ -5,7 +5,7 @@ Imports ElriRix
 Public Class ContentEditorTests
 
     Private Shared Function WordList(ByVal ParamArray colLines() As String) As String
-        Dim strPath As String = IO.Path.Combine(IO.Path.GetTempPath(), "elririx-" & Guid.NewGuid().ToString("N") & ".txt")
+        Dim strPath As String = Program.TempPath("words.txt")
         IO.File.WriteAllLines(strPath, colLines)
         Return strPath
     End Function

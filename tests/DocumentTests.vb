@@ -4,12 +4,6 @@ Imports ElriRix
 <Collection("Program")>
 Public Class DocumentTests
 
-    Private Shared Function TempPath(ByVal strName As String) As String
-        Dim strFolder As String = IO.Path.Combine(IO.Path.GetTempPath(), "elririx-" & Guid.NewGuid().ToString("N"))
-        IO.Directory.CreateDirectory(strFolder)
-        Return IO.Path.Combine(strFolder, strName)
-    End Function
-
     <Fact>
     Public Sub SaveAsWritesTheFileAndOpenBringsItBackOnce()
         Dim objSource As CActivity = OpenFromTree("Countries and Capitals")
@@ -17,7 +11,7 @@ Public Class DocumentTests
                         objSource.Controls.cboCardLayout.SelectedItem = "2 x 2"
                         objSource.Document.CallPageLineWidth = 3
                     End Sub)
-        Dim strPath As String = TempPath("Capitals.bng")
+        Dim strPath As String = Program.TempPath("Capitals.bng")
         Program.Dialogs.Enqueue(Program.AnswerFileDialog(strPath))
         ClickItem("bSaveAs")
         Assert.True(IO.File.Exists(strPath))

@@ -141,14 +141,20 @@ Friend NotInheritable Class Program
     ''' returns the log's path: it stands in for the browser opener or the help viewer.
     ''' </summary>
     Public Shared Function RecordCommand(ByVal strCommand As String) As String
-        Dim strFolder As String = IO.Path.Combine(IO.Path.GetTempPath(), "elririx-" & Guid.NewGuid().ToString("N"))
-        IO.Directory.CreateDirectory(strFolder)
-        Dim strLog As String = IO.Path.Combine(strFolder, strCommand & ".log")
-        Dim strProgram As String = IO.Path.Combine(strFolder, strCommand)
+        Dim strProgram As String = TempPath(strCommand)
+        Dim strLog As String = strProgram & ".log"
+        Dim strFolder As String = IO.Path.GetDirectoryName(strProgram)
         IO.File.WriteAllText(strProgram, "#!/bin/sh" & vbLf & "echo ""$@"" >> '" & strLog & "'" & vbLf)
         Process.Start("chmod", "+x """ & strProgram & """").WaitForExit()
         Environment.SetEnvironmentVariable("PATH", strFolder & ":" & Environment.GetEnvironmentVariable("PATH"))
         Return strLog
+    End Function
+
+    ''' <summary>A path of that name in a new folder of its own.</summary>
+    Public Shared Function TempPath(ByVal strName As String) As String
+        Dim strFolder As String = IO.Path.Combine(IO.Path.GetTempPath(), "elririx-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(strFolder)
+        Return IO.Path.Combine(strFolder, strName)
     End Function
 
     Public Shared Function WaitForFile(ByVal strPath As String) As String
