@@ -4,7 +4,10 @@
 # cups-pdf's, with the US Letter paper named "Letter" as Windows drivers name it, the default.
 # PDFs land in ~/PDF.
 if command -v cupsd >/dev/null 2>&1; then
-  lpstat -r >/dev/null 2>&1 || { cupsd; sleep 1; }
+  if ! lpstat -r 2>/dev/null | grep -q "^scheduler is running"; then
+    cupsd
+    for i in $(seq 20); do lpstat -r 2>/dev/null | grep -q "^scheduler is running" && break; sleep 0.5; done
+  fi
   if ! lpstat -d 2>/dev/null | grep -q "destination:"; then
     ppd=$(mktemp)
     sed 's|Letter/US Letter:|Letter/Letter:|' /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd > "$ppd"
