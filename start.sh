@@ -8,8 +8,7 @@ exe="$here/src/bin/Debug/net48/ElriRix.exe"
 [ -f "$exe" ] || dotnet build "$here/src/ElriRix.vbproj" -nologo -v q >&2
 "$here/printer.sh"
 # A US locale where none, or only the C locale, is set: the page setup code converts margins for
-# metric regions as
-# Windows needed, which Mono's own page setup dialog already does.
+# metric regions as Windows needed, which Mono's own page setup dialog already does.
 case "${LANG:-C}" in C|C.*|POSIX) LANG=en_US.UTF-8 ;; esac
 export LANG MONO_IOMAP=all MONO_HELP_VIEWER=xchm
 exec mono "$exe" "$@"
