@@ -10,5 +10,7 @@ exe="$here/src/bin/Debug/net48/ElriRix.exe"
 # A US locale where none, or only the C locale, is set: the page setup code converts margins for
 # metric regions as Windows needed, which Mono's own page setup dialog already does.
 case "${LANG:-C}" in C|C.*|POSIX) LANG=en_US.UTF-8 ;; esac
-export LANG MONO_IOMAP=all MONO_HELP_VIEWER=xchm
+# xchm's wxWidgets takes *.htm for XHTML from the system's MIME database and shows the pages as
+# source; without that database it reads .htm as HTML.
+export LANG MONO_IOMAP=all MONO_HELP_VIEWER=xchm wx_filesys_no_mimetypesmanager=1
 exec mono "$exe" "$@"
