@@ -32,6 +32,9 @@ Partial Class FCalendar
         '
         'calMonth
         '
+        ' 8 points: at the form's 8.25 Mono sizes the calendar's rows below its line height and
+        ' draws no day names or dates.
+        Me.calMonth.Font = New System.Drawing.Font("Tahoma", 8.0!)
         Me.calMonth.Location = New System.Drawing.Point(12, 12)
         Me.calMonth.Name = "calMonth"
         Me.calMonth.TabIndex = 0
