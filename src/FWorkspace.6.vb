@@ -4,7 +4,6 @@ Imports DevComponents.DotNetBar
 Partial Friend Class FWorkspace
     Inherits System.Windows.Forms.Form
 
-
 	''' <summary>
 	''' Opens an activity that was previously saved to a file
 	''' </summary>
