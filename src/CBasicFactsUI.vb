@@ -312,7 +312,7 @@ Public Class CBasicFactsUI
             With lblSubtrahend
                 .Name = "lblSubtrahend"
                 .AutoSize = True
-                .Text = "Subtrahend:"
+                .Text = "Minuend:"
                 .Left = intPageStartX
                 .Top = intOpsRow2Y - (.Height / 2)
             End With
@@ -345,7 +345,7 @@ Public Class CBasicFactsUI
             With lblMinuend
                 .Name = "lblMinuend"
                 .AutoSize = True
-                .Text = "Minuend:"
+                .Text = "Subtrahend:"
                 .Left = intPageStartX
                 .Top = intOpsRow3Y - (.Height / 2)
             End With

@@ -60,7 +60,7 @@ Public Class CNumberRecognitionOperations
                 intHighNumber = .txtHigh.Text
             End With                            '   end with Parent.Controls
 
-            NumberGenerator.GetNumbers(intNumberOfOperations, intLowNumber, intHighNumber)
+            NumberGenerator.GetNumbers(intNumberOfOperations, intLowNumber, intHighNumber + 1)
 
             For intX As Integer = 0 To intNumberOfOperations - 1
                 With MOperations.Operations(intX)

@@ -46,7 +46,7 @@ Public Class CRomanNumeralsOperations
             intHigh = objControls.txtHigh.Text
             objControls = Nothing
 
-            NumberGenerator.GetNumbers(intNumberOfOperations, intLow, intHigh)
+            NumberGenerator.GetNumbers(intNumberOfOperations, intLow, intHigh + 1)
             For intLoop = 0 To intNumberOfOperations - 1
                 Operations(intLoop).Answer = ConvertToRoman(NumberGenerator.Numbers(intLoop).Number1)
                 ' The question shows the number with group separators, e.g. 1234 becomes "1,234";

@@ -39,16 +39,20 @@ Public Class ActivityTests
     Public Sub RomanNumeralsComeFromThePanelsRange()
         Dim objActivity As CActivity = OpenFromTree("Roman Numerals")
         Program.Run(Sub()
-                        objActivity.Controls.txtLow.Text = "1000"
-                        objActivity.Controls.txtHigh.Text = "2000"
+                        objActivity.Controls.txtLow.Text = "1998"
+                        objActivity.Controls.txtHigh.Text = "2003"
                     End Sub)
         PressKeys(Keys.Control Or Keys.G)
+        Dim colNumbers As New List(Of Integer)
         For Each strLine As String In CallLines(objActivity)
             Dim colParts As String() = strLine.Split(" "c)
             Dim intNumber As Integer = Integer.Parse(colParts(0), Globalization.NumberStyles.AllowThousands, Globalization.CultureInfo.CurrentCulture)
-            Assert.InRange(intNumber, 1000, 2000)
+            Assert.InRange(intNumber, 1998, 2003)
             Assert.Equal(intNumber, RomanValue(colParts(1).Trim("("c, ")"c)))
+            colNumbers.Add(intNumber)
         Next
+        ' The call sheets hold the whole range, the High value with it.
+        Assert.Contains(2003, colNumbers)
     End Sub
 
     <Fact>
@@ -65,6 +69,7 @@ Public Class ActivityTests
             Assert.StartsWith("twenty", strLine)
             Assert.InRange(CInt(strLine.Split("("c)(1).TrimEnd(")"c)), 20, 29)
         Next
+        Assert.Contains(colLines, Function(l) l.EndsWith("(29)"))
     End Sub
 
     <Fact>
