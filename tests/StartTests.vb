@@ -57,7 +57,9 @@ Public Class StartTests
                         Assert.Equal(12, objWorkspace.trviewActivities.Nodes.Cast(Of TreeNode).Sum(Function(n) 1 + n.Nodes.Count))
                         Assert.Contains(objWorkspace.tabWorkspace.TabPages, Function(p) p.Title = "Start Page")
                         Assert.Equal(New String() {"bFile", "bView", "bFormat", "bTools", "bHelp"}, CType(objWorkspace.barTopDockSite.Controls(1), MenuStrip).Items.Cast(Of ToolStripItem).Select(Function(i) i.Name))
-                        Assert.Equal(DateTime.Today.ToLongDateString, CType(objWorkspace.barBottomDockSite.Controls(0), StatusStrip).Items("bDate").Text)
+                        Dim objDate As ToolStripItem = CType(objWorkspace.barBottomDockSite.Controls(0), StatusStrip).Items("bDate")
+                        Assert.Equal(DateTime.Today.ToLongDateString, objDate.Text)
+                        Assert.True(objDate.Width >= TextRenderer.MeasureText(objDate.Text, objDate.Font).Width, "The date is cut off")
                     End Sub)
     End Sub
 

@@ -677,9 +677,11 @@ Namespace DevComponents.DotNetBar
             Dim objHost As ToolStripStatusLabel = TryCast(HostItem, ToolStripStatusLabel)
             If objHost Is Nothing Then Exit Sub
             objHost.Spring = _blnStretch
+            ' A width is set in the library's font, narrower than this one: the label widens to show
+            ' its whole text.
             If _intWidth >= 0 AndAlso Not _blnStretch Then
                 objHost.AutoSize = False
-                objHost.Width = _intWidth
+                objHost.Width = Math.Max(_intWidth, TextRenderer.MeasureText(objHost.Text, objHost.Font).Width + objHost.Padding.Horizontal)
             End If
             If _eBorderType = eBorderType.SingleLine Then
                 objHost.BorderSides = ToolStripStatusLabelBorderSides.All
