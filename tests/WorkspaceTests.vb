@@ -35,6 +35,21 @@ Public Class WorkspaceTests
     End Sub
 
     <Fact>
+    Public Sub ManyTabsWrapOntoRowsAboveThePage()
+        For Each strNode As String In {"Traditional Bingo", "Basic Facts and Operations", "Roman Numerals", "Number Recognition", "Antonyms", "Synonyms", "French - English", "Countries and Capitals"}
+            OpenFromTree(strNode)
+        Next
+        Program.Run(Sub()
+                        Dim objStrip As ToolStrip = Program.Workspace.tabWorkspace.Controls.OfType(Of ToolStrip)().First()
+                        Assert.All(objStrip.Items.Cast(Of ToolStripItem), Sub(i)
+                                                                               Assert.True(i.Visible AndAlso i.Placement = ToolStripItemPlacement.Main, i.Text)
+                                                                               Assert.True(objStrip.ClientRectangle.Contains(i.Bounds), i.Text)
+                                                                           End Sub)
+                        Assert.True(Program.Workspace.tabWorkspace.SelectedTab.Top >= objStrip.Bottom)
+                    End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PagesTurnBetweenCardAndCallSheetsAtTheChosenZoom()
         Dim objActivity As CActivity = OpenFromTree("Number Recognition")
         Assert.False(FindItem("bPreviousPage").Enabled)

@@ -52,13 +52,30 @@ Namespace Crownwood.Magic.Controls
             _objCloseButton.Name = "Close"
             _objCloseButton.ToolTipText = "Close"
             _objCloseButton.Visible = False
-            AddHandler _objCloseButton.Click, Sub(sender As Object, e As EventArgs) RaiseEvent ClosePressed(Me, EventArgs.Empty)
+            AddHandler _objCloseButton.Click, AddressOf CloseButton_Click
             _objTabStrip.Items.Add(_objCloseButton)
             Controls.Add(_objTabStrip)
         End Sub
 
         Public ReadOnly Property TabPages As TabPageCollection
+
+        ''' <summary>True wraps the tab buttons onto further rows, the close button after the last.</summary>
         Public Property Multiline As Boolean
+            Get
+                Return _objTabStrip.LayoutStyle = ToolStripLayoutStyle.Flow
+            End Get
+            Set(ByVal value As Boolean)
+                ' A flow lays out no item on the right.
+                If value Then
+                    _objTabStrip.LayoutStyle = ToolStripLayoutStyle.Flow
+                    _objCloseButton.Alignment = ToolStripItemAlignment.Left
+                Else
+                    _objTabStrip.LayoutStyle = ToolStripLayoutStyle.HorizontalStackWithOverflow
+                    _objCloseButton.Alignment = ToolStripItemAlignment.Right
+                End If
+            End Set
+        End Property
+
         Public Property PositionTop As Boolean = True
         Public Property IDEPixelArea As Boolean
 
@@ -96,17 +113,26 @@ Namespace Crownwood.Magic.Controls
 
         ''' <summary>Rebuilds the tab buttons, one a page, the selected one pressed.</summary>
         Friend Sub ShowTabs()
-            For intIndex As Integer = _objTabStrip.Items.Count - 1 To 0 Step -1
-                If _objTabStrip.Items(intIndex) IsNot _objCloseButton Then _objTabStrip.Items.RemoveAt(intIndex)
-            Next
+            _objTabStrip.Items.Clear()
             For intIndex As Integer = 0 To TabPages.Count - 1
-                Dim intPage As Integer = intIndex
                 Dim objTab As New ToolStripButton(TabPages(intIndex).Title)
                 objTab.Name = TabPages(intIndex).Title
                 objTab.Checked = (intIndex = _intSelectedIndex)
-                AddHandler objTab.Click, Sub(sender As Object, e As EventArgs) SelectedIndex = intPage
-                _objTabStrip.Items.Insert(intIndex, objTab)
+                AddHandler objTab.Click, AddressOf Tab_Click
+                _objTabStrip.Items.Add(objTab)
             Next
+            ' Added again after the tabs: Mono's flow layout keeps the placement an item was last given, and
+            ' adding it gives it a place on the strip.
+            _objTabStrip.Items.Add(_objCloseButton)
+        End Sub
+
+        ''' <summary>The tab buttons stand first in the strip, in the pages' order.</summary>
+        Private Sub Tab_Click(ByVal sender As Object, ByVal e As EventArgs)
+            SelectedIndex = _objTabStrip.Items.IndexOf(CType(sender, ToolStripItem))
+        End Sub
+
+        Private Sub CloseButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+            RaiseEvent ClosePressed(Me, EventArgs.Empty)
         End Sub
 
         Private Sub ShowSelection()
