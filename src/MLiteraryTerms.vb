@@ -15,295 +15,295 @@ Module MLiteraryTerms
 
         Try
             i += 1
-            VocabData(i).Question = "a comparison of two unlike things using like or as"
+            VocabData(i).Question = "compares with like or as"
             VocabData(i).Answer = "simile"
 
             i += 1
-            VocabData(i).Question = "a comparison that says one thing is another"
+            VocabData(i).Question = "says A is B"
             VocabData(i).Answer = "metaphor"
 
             i += 1
-            VocabData(i).Question = "the repetition of the same first consonant sound in nearby words"
+            VocabData(i).Question = "repeated first sounds"
             VocabData(i).Answer = "alliteration"
 
             i += 1
-            VocabData(i).Question = "a word that imitates the sound it names"
+            VocabData(i).Question = "sound word"
             VocabData(i).Answer = "onomatopoeia"
 
             i += 1
-            VocabData(i).Question = "giving human qualities to an animal, object or idea"
+            VocabData(i).Question = "human traits"
             VocabData(i).Answer = "personification"
 
             i += 1
-            VocabData(i).Question = "a deliberate, extreme exaggeration"
+            VocabData(i).Question = "extreme exaggeration"
             VocabData(i).Answer = "hyperbole"
 
             i += 1
-            VocabData(i).Question = "an expression whose meaning differs from its literal words"
+            VocabData(i).Question = "a non-literal saying"
             VocabData(i).Answer = "idiom"
 
             i += 1
-            VocabData(i).Question = "a contrast between what is expected and what happens"
+            VocabData(i).Question = "an unexpected twist"
             VocabData(i).Answer = "irony"
 
             i += 1
-            VocabData(i).Question = "hints or clues about what will happen later in a story"
+            VocabData(i).Question = "early hints"
             VocabData(i).Answer = "foreshadowing"
 
             i += 1
-            VocabData(i).Question = "a scene that interrupts the story to show an earlier event"
+            VocabData(i).Question = "a scene from the past"
             VocabData(i).Answer = "flashback"
 
             i += 1
-            VocabData(i).Question = "the main character of a story"
+            VocabData(i).Question = "the main character"
             VocabData(i).Answer = "protagonist"
 
             i += 1
-            VocabData(i).Question = "the character or force that opposes the main character"
+            VocabData(i).Question = "the hero's opponent"
             VocabData(i).Answer = "antagonist"
 
             i += 1
-            VocabData(i).Question = "the sequence of events in a story"
+            VocabData(i).Question = "the events of a story"
             VocabData(i).Answer = "plot"
 
             i += 1
-            VocabData(i).Question = "the time and place in which a story happens"
+            VocabData(i).Question = "time and place"
             VocabData(i).Answer = "setting"
 
             i += 1
-            VocabData(i).Question = "the central message or insight about life in a work"
+            VocabData(i).Question = "the main message"
             VocabData(i).Answer = "theme"
 
             i += 1
-            VocabData(i).Question = "the struggle between opposing forces in a story"
+            VocabData(i).Question = "the struggle in a story"
             VocabData(i).Answer = "conflict"
 
             i += 1
-            VocabData(i).Question = "the turning point or moment of greatest tension in a plot"
+            VocabData(i).Question = "the turning point"
             VocabData(i).Answer = "climax"
 
             i += 1
-            VocabData(i).Question = "the part of a plot where the conflict is settled"
+            VocabData(i).Question = "how the conflict ends"
             VocabData(i).Answer = "resolution"
 
             i += 1
-            VocabData(i).Question = "the opening of a story that introduces characters and setting"
+            VocabData(i).Question = "the story's introduction"
             VocabData(i).Answer = "exposition"
 
             i += 1
-            VocabData(i).Question = "the events that build tension toward the climax"
+            VocabData(i).Question = "the build-up"
             VocabData(i).Answer = "rising action"
 
             i += 1
-            VocabData(i).Question = "the events after the climax that lead to the ending"
+            VocabData(i).Question = "the wind-down"
             VocabData(i).Answer = "falling action"
 
             i += 1
-            VocabData(i).Question = "the voice that tells the story"
+            VocabData(i).Question = "the storyteller"
             VocabData(i).Answer = "narrator"
 
             i += 1
-            VocabData(i).Question = "the perspective from which a story is told"
+            VocabData(i).Question = "the story's angle"
             VocabData(i).Answer = "point of view"
 
             i += 1
-            VocabData(i).Question = "a point of view in which the narrator uses I"
+            VocabData(i).Question = "told with I and me"
             VocabData(i).Answer = "first person"
 
             i += 1
-            VocabData(i).Question = "a point of view in which the narrator uses he, she or they"
+            VocabData(i).Question = "uses he or she"
             VocabData(i).Answer = "third person"
 
             i += 1
-            VocabData(i).Question = "a narrator who knows the thoughts of every character"
+            VocabData(i).Question = "all-knowing"
             VocabData(i).Answer = "omniscient"
 
             i += 1
-            VocabData(i).Question = "the feeling a work creates in the reader"
+            VocabData(i).Question = "the feeling a reader gets"
             VocabData(i).Answer = "mood"
 
             i += 1
-            VocabData(i).Question = "the author's attitude toward the subject or audience"
+            VocabData(i).Question = "the author's attitude"
             VocabData(i).Answer = "tone"
 
             i += 1
-            VocabData(i).Question = "a person, place or thing that stands for something beyond itself"
+            VocabData(i).Question = "stands for an idea"
             VocabData(i).Answer = "symbol"
 
             i += 1
-            VocabData(i).Question = "language that appeals to the five senses"
+            VocabData(i).Question = "sensory words"
             VocabData(i).Answer = "imagery"
 
             i += 1
-            VocabData(i).Question = "the repetition of vowel sounds in nearby words"
+            VocabData(i).Question = "vowel echoes"
             VocabData(i).Answer = "assonance"
 
             i += 1
-            VocabData(i).Question = "the repetition of consonant sounds within or at the ends of words"
+            VocabData(i).Question = "a half rhyme"
             VocabData(i).Answer = "consonance"
 
             i += 1
-            VocabData(i).Question = "the repetition of the same ending sounds in words"
+            VocabData(i).Question = "matching end sounds"
             VocabData(i).Answer = "rhyme"
 
             i += 1
-            VocabData(i).Question = "the pattern of end rhymes in a poem"
+            VocabData(i).Question = "the rhyme plan"
             VocabData(i).Answer = "rhyme scheme"
 
             i += 1
-            VocabData(i).Question = "the pattern of stressed and unstressed syllables in a line"
+            VocabData(i).Question = "the beat of a poem"
             VocabData(i).Answer = "rhythm"
 
             i += 1
-            VocabData(i).Question = "a regular, repeated pattern of rhythm in poetry"
+            VocabData(i).Question = "a beat pattern"
             VocabData(i).Answer = "meter"
 
             i += 1
-            VocabData(i).Question = "a group of lines forming a unit in a poem"
+            VocabData(i).Question = "a poem's paragraph"
             VocabData(i).Answer = "stanza"
 
             i += 1
-            VocabData(i).Question = "two lines of poetry that usually rhyme"
+            VocabData(i).Question = "two rhyming lines"
             VocabData(i).Answer = "couplet"
 
             i += 1
-            VocabData(i).Question = "a stanza of four lines"
+            VocabData(i).Question = "a four-line stanza"
             VocabData(i).Answer = "quatrain"
 
             i += 1
-            VocabData(i).Question = "a fourteen-line poem with a set rhyme scheme"
+            VocabData(i).Question = "a fourteen-line poem"
             VocabData(i).Answer = "sonnet"
 
             i += 1
-            VocabData(i).Question = "a three-line Japanese poem of five, seven and five syllables"
+            VocabData(i).Question = "a 5-7-5 syllable poem"
             VocabData(i).Answer = "haiku"
 
             i += 1
-            VocabData(i).Question = "a funny five-line poem with an AABBA rhyme scheme"
+            VocabData(i).Question = "a funny five-line poem"
             VocabData(i).Answer = "limerick"
 
             i += 1
-            VocabData(i).Question = "poetry without a regular rhyme or meter"
+            VocabData(i).Question = "rule-free poetry"
             VocabData(i).Answer = "free verse"
 
             i += 1
-            VocabData(i).Question = "a poem or song that tells a story"
+            VocabData(i).Question = "a song that tells a story"
             VocabData(i).Answer = "ballad"
 
             i += 1
-            VocabData(i).Question = "a long narrative poem about a hero's great deeds"
+            VocabData(i).Question = "a long poem about a hero"
             VocabData(i).Answer = "epic"
 
             i += 1
-            VocabData(i).Question = "a formal poem that praises a person or thing"
+            VocabData(i).Question = "a praise poem"
             VocabData(i).Answer = "ode"
 
             i += 1
-            VocabData(i).Question = "a poem of mourning for someone who has died"
+            VocabData(i).Question = "a poem of mourning"
             VocabData(i).Answer = "elegy"
 
             i += 1
-            VocabData(i).Question = "a poem that tells a story"
+            VocabData(i).Question = "a story poem"
             VocabData(i).Answer = "narrative poem"
 
             i += 1
-            VocabData(i).Question = "a short poem expressing personal feelings"
+            VocabData(i).Question = "a feeling poem"
             VocabData(i).Answer = "lyric poem"
 
             i += 1
-            VocabData(i).Question = "a line or phrase repeated at intervals in a poem or song"
+            VocabData(i).Question = "a repeated line or verse"
             VocabData(i).Answer = "refrain"
 
             i += 1
-            VocabData(i).Question = "the words that characters speak to each other"
+            VocabData(i).Question = "talk between characters"
             VocabData(i).Answer = "dialogue"
 
             i += 1
-            VocabData(i).Question = "a long speech by one character to others"
+            VocabData(i).Question = "one long speech"
             VocabData(i).Answer = "monologue"
 
             i += 1
-            VocabData(i).Question = "a speech in which a character alone on stage speaks thoughts aloud"
+            VocabData(i).Question = "a speech to oneself"
             VocabData(i).Answer = "soliloquy"
 
             i += 1
-            VocabData(i).Question = "a remark a character makes to the audience that others on stage do not hear"
+            VocabData(i).Question = "a remark to the audience"
             VocabData(i).Answer = "aside"
 
             i += 1
-            VocabData(i).Question = "instructions in a play about movement, sound or setting"
+            VocabData(i).Question = "acting notes"
             VocabData(i).Answer = "stage directions"
 
             i += 1
-            VocabData(i).Question = "a major division of a play"
+            VocabData(i).Question = "a major part of a play"
             VocabData(i).Answer = "act"
 
             i += 1
-            VocabData(i).Question = "a smaller division of an act in a play"
+            VocabData(i).Question = "a part of an act"
             VocabData(i).Answer = "scene"
 
             i += 1
-            VocabData(i).Question = "a story written to be performed by actors"
+            VocabData(i).Question = "a story to be acted"
             VocabData(i).Answer = "drama"
 
             i += 1
-            VocabData(i).Question = "a work that is light and humorous and ends happily"
+            VocabData(i).Question = "a funny play"
             VocabData(i).Answer = "comedy"
 
             i += 1
-            VocabData(i).Question = "a work in which the main character meets downfall or disaster"
+            VocabData(i).Question = "a sad play"
             VocabData(i).Answer = "tragedy"
 
             i += 1
-            VocabData(i).Question = "a short story with animal characters that teaches a lesson"
+            VocabData(i).Question = "a lesson tale"
             VocabData(i).Answer = "fable"
 
             i += 1
-            VocabData(i).Question = "the lesson taught by a story"
+            VocabData(i).Question = "the lesson of a story"
             VocabData(i).Answer = "moral"
 
             i += 1
-            VocabData(i).Question = "a traditional story that explains nature or the beliefs of a people"
+            VocabData(i).Question = "explains nature"
             VocabData(i).Answer = "myth"
 
             i += 1
-            VocabData(i).Question = "a traditional story about a hero, often based partly on history"
+            VocabData(i).Question = "a hero's story, partly true"
             VocabData(i).Answer = "legend"
 
             i += 1
-            VocabData(i).Question = "a story passed down by word of mouth among ordinary people"
+            VocabData(i).Question = "a passed-down tale"
             VocabData(i).Answer = "folktale"
 
             i += 1
-            VocabData(i).Question = "a story with magical beings and events, often for children"
+            VocabData(i).Question = "a story with magic"
             VocabData(i).Answer = "fairy tale"
 
             i += 1
-            VocabData(i).Question = "a humorous story with wildly exaggerated events and heroes"
+            VocabData(i).Question = "a boastful story"
             VocabData(i).Answer = "tall tale"
 
             i += 1
-            VocabData(i).Question = "writing about imaginary people and events"
+            VocabData(i).Question = "made-up writing"
             VocabData(i).Answer = "fiction"
 
             i += 1
-            VocabData(i).Question = "writing about real people and events"
+            VocabData(i).Question = "writing about real facts"
             VocabData(i).Answer = "nonfiction"
 
             i += 1
-            VocabData(i).Question = "the story of a person's life written by someone else"
+            VocabData(i).Question = "a life story by another"
             VocabData(i).Answer = "biography"
 
             i += 1
-            VocabData(i).Question = "the story of a person's life written by that person"
+            VocabData(i).Question = "my life story"
             VocabData(i).Answer = "autobiography"
 
             i += 1
-            VocabData(i).Question = "an account of events from the writer's own experience"
+            VocabData(i).Question = "memories of a writer's life"
             VocabData(i).Answer = "memoir"
 
             i += 1
-            VocabData(i).Question = "a short piece of nonfiction on one subject"
+            VocabData(i).Question = "a short prose piece"
             VocabData(i).Answer = "essay"
 
             i += 1
@@ -311,107 +311,107 @@ Module MLiteraryTerms
             VocabData(i).Answer = "novel"
 
             i += 1
-            VocabData(i).Question = "a brief work of fiction that can be read at one sitting"
+            VocabData(i).Question = "brief fiction"
             VocabData(i).Answer = "short story"
 
             i += 1
-            VocabData(i).Question = "a category or type of literature"
+            VocabData(i).Question = "a category of writing"
             VocabData(i).Answer = "genre"
 
             i += 1
-            VocabData(i).Question = "ordinary written language, not arranged in lines of verse"
+            VocabData(i).Question = "everyday writing"
             VocabData(i).Answer = "prose"
 
             i += 1
-            VocabData(i).Question = "the ways an author reveals what a character is like"
+            VocabData(i).Question = "portrayal"
             VocabData(i).Answer = "characterization"
 
             i += 1
-            VocabData(i).Question = "a character who changes during a story"
+            VocabData(i).Question = "changes"
             VocabData(i).Answer = "dynamic character"
 
             i += 1
-            VocabData(i).Question = "a character who stays the same throughout a story"
+            VocabData(i).Question = "stays the same"
             VocabData(i).Answer = "static character"
 
             i += 1
-            VocabData(i).Question = "a character with only one or two traits"
+            VocabData(i).Question = "one-sided"
             VocabData(i).Answer = "flat character"
 
             i += 1
-            VocabData(i).Question = "a fully developed character with many traits"
+            VocabData(i).Question = "many-sided"
             VocabData(i).Answer = "round character"
 
             i += 1
-            VocabData(i).Question = "a character whose contrast highlights another character's qualities"
+            VocabData(i).Question = "a contrast character"
             VocabData(i).Answer = "foil"
 
             i += 1
-            VocabData(i).Question = "a reference to a well-known person, place, event or work"
+            VocabData(i).Question = "a passing reference"
             VocabData(i).Answer = "allusion"
 
             i += 1
-            VocabData(i).Question = "a comparison that explains something by showing its likeness to something else"
+            VocabData(i).Question = "a likeness to explain"
             VocabData(i).Answer = "analogy"
 
             i += 1
-            VocabData(i).Question = "a phrase that joins two opposite words, such as jumbo shrimp"
+            VocabData(i).Question = "opposites joined"
             VocabData(i).Answer = "oxymoron"
 
             i += 1
-            VocabData(i).Question = "a play on words with more than one meaning or similar sounds"
+            VocabData(i).Question = "a play on words"
             VocabData(i).Answer = "pun"
 
             i += 1
-            VocabData(i).Question = "a statement that seems to contradict itself but may be true"
+            VocabData(i).Question = "a true contradiction"
             VocabData(i).Answer = "paradox"
 
             i += 1
-            VocabData(i).Question = "saying less than is meant, for effect"
+            VocabData(i).Question = "saying less"
             VocabData(i).Answer = "understatement"
 
             i += 1
-            VocabData(i).Question = "an expression used so often that it has lost its freshness"
+            VocabData(i).Question = "an overused phrase"
             VocabData(i).Answer = "cliche"
 
             i += 1
-            VocabData(i).Question = "the form of a language spoken in a particular place or group"
+            VocabData(i).Question = "regional speech"
             VocabData(i).Answer = "dialect"
 
             i += 1
-            VocabData(i).Question = "a feeling of uncertainty about what will happen next"
+            VocabData(i).Question = "tense uncertainty"
             VocabData(i).Answer = "suspense"
 
             i += 1
-            VocabData(i).Question = "writing that mocks people or institutions to expose faults"
+            VocabData(i).Question = "mocking to criticize"
             VocabData(i).Answer = "satire"
 
             i += 1
-            VocabData(i).Question = "an imitation of a work meant to make fun of it"
+            VocabData(i).Question = "a funny imitation"
             VocabData(i).Answer = "parody"
 
             i += 1
-            VocabData(i).Question = "a story in which characters and events stand for ideas"
+            VocabData(i).Question = "a symbolic story"
             VocabData(i).Answer = "allegory"
 
             i += 1
-            VocabData(i).Question = "a brief story about an interesting or funny event"
+            VocabData(i).Question = "a brief true story"
             VocabData(i).Answer = "anecdote"
 
             i += 1
-            VocabData(i).Question = "a story about a crime or puzzle to be solved"
+            VocabData(i).Question = "a crime puzzle"
             VocabData(i).Answer = "mystery"
 
             i += 1
-            VocabData(i).Question = "using the same word or phrase more than once for effect"
+            VocabData(i).Question = "repeating for effect"
             VocabData(i).Answer = "repetition"
 
             i += 1
-            VocabData(i).Question = "the author's choice of words"
+            VocabData(i).Question = "the author's word choice"
             VocabData(i).Answer = "diction"
 
             i += 1
-            VocabData(i).Question = "the reason an author writes: to inform, persuade or entertain"
+            VocabData(i).Question = "the writer's aim"
             VocabData(i).Answer = "author's purpose"
 
         Catch tmpException As Exception

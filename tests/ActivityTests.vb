@@ -112,11 +112,22 @@ Public Class ActivityTests
     End Sub
 
     <Fact>
-    Public Sub LiteraryTermsCardsCarryTermsAndCallSheetsTheirDefinitions()
+    Public Sub LiteraryTermsCaptionsReadWholeInTheirCallCells()
         Dim objActivity As CActivity = OpenFromTree("Literary Terms")
-        Dim strTerm As String = CardCells(objActivity).First(Function(c) c <> "FREE")
-        Dim strLine As String = CallLines(objActivity).Single(Function(l) l.EndsWith(" (" & strTerm & ")"))
-        Assert.True(strLine.Length > strTerm.Length * 2, strLine)
+        Dim colCaptions As New List(Of String)
+        Program.Run(Sub()
+                        MLiteraryTerms.GetVocabData()
+                        For intItem As Integer = 0 To 99
+                            colCaptions.Add(MVocabData.VocabData(intItem).Question & " (" & MVocabData.VocabData(intItem).Answer & ")")
+                        Next
+                    End Sub)
+        Assert.Equal(100, colCaptions.Distinct().Count())
+        Dim intFirstCall As Integer = objActivity.Document.Pages.Cast(Of CDocumentPage).ToList().FindIndex(Function(p) p.PageType = "callpage")
+        Dim objCell As CCell = objActivity.Document.Pages(intFirstCall).Tables(0).Cells(5)
+        Dim objFormat As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
+        Using objBitmap As New Bitmap(1, 1), objGraphics As Graphics = Graphics.FromImage(objBitmap)
+            Assert.Empty(colCaptions.Where(Function(c) objGraphics.MeasureString(c, objActivity.Document.CallPageFont, objCell.Width, objFormat).Height > objCell.Height))
+        End Using
     End Sub
 
     <Fact>
