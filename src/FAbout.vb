@@ -4,9 +4,9 @@
 Public Class FAbout
 
     Private Sub FAbout_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim version As System.Version = System.Reflection.Assembly.GetExecutingAssembly.GetName.Version
+        Dim objVersion As System.Version = System.Reflection.Assembly.GetExecutingAssembly.GetName.Version
         lblName.Text = MStart.Workspace.ApplicationName
-        lblVersion.Text = "Version " & version.Major & "." & version.Minor & "." & version.Build
+        lblVersion.Text = "Version " & objVersion.Major & "." & objVersion.Minor & "." & objVersion.Build
         Me.Text = "About " & MStart.Workspace.ApplicationName
     End Sub
 

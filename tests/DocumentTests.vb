@@ -41,25 +41,26 @@ Public Class DocumentTests
         Assert.Contains("<Answer>Atlantis</Answer>", IO.File.ReadAllText(strPath))
     End Sub
 
+    ''' <summary>File > Page Setup, the orientation of that name, OK.</summary>
+    Private Shared Sub SetUpPage(ByVal strOrientation As String)
+        Program.Dialogs.Enqueue(Sub(objDialog As Form)
+                                    ClickControl(objDialog.Controls.Find(strOrientation, True)(0))
+                                    Program.PressButton(objDialog, "OK")
+                                End Sub)
+        ClickItem("bPageSetup")
+    End Sub
+
     <Fact>
     Public Sub PageSetupIsKeptAndRegeneratesThePages()
         Dim objActivity As CActivity = OpenFromTree("Traditional Bingo")
         Dim intPortraitWidth As Integer = objActivity.Document.PageWidth
-        Program.Dialogs.Enqueue(Sub(objDialog As Form)
-                                    ClickControl(objDialog.Controls.Find("radio_landscape", True)(0))
-                                    Program.PressButton(objDialog, "OK")
-                                End Sub)
-        ClickItem("bPageSetup")
+        SetUpPage("radio_landscape")
         Assert.True(Program.Workspace.AppSettings.PrinterSettings.Landscape)
         Assert.Equal("Letter", Program.Workspace.AppSettings.PrinterSettings.PaperName)
         Assert.True(objActivity.Document.PageWidth > intPortraitWidth)
         Assert.Equal(CInt(objActivity.Document.PageWidth * objActivity.Document.Zoom), objActivity.Controls.picPage.Width)
 
-        Program.Dialogs.Enqueue(Sub(objDialog As Form)
-                                    ClickControl(objDialog.Controls.Find("radio_portrait", True)(0))
-                                    Program.PressButton(objDialog, "OK")
-                                End Sub)
-        ClickItem("bPageSetup")
+        SetUpPage("radio_portrait")
         Assert.False(Program.Workspace.AppSettings.PrinterSettings.Landscape)
     End Sub
 

@@ -93,12 +93,6 @@ Friend NotInheritable Class Program
         If colReports.Count > 0 Then Throw New Xunit.Sdk.XunitException("Error report: " & String.Join(vbLf, colReports))
     End Sub
 
-    Public Shared Function Run(Of T)(ByVal objStep As Func(Of T)) As T
-        Dim objResult As T
-        Run(Sub() objResult = objStep())
-        Return objResult
-    End Function
-
     ''' <summary>The dialogs shown since the last call, by type and caption.</summary>
     Public Shared Function TakeSeenDialogs() As List(Of String)
         Dim colSeen As New List(Of String)(_colSeenDialogs)

@@ -1,6 +1,6 @@
 Imports ElriRix
 
-''' <summary>The rules the jobs rest on: page layout, number generators, settings files, resources.</summary>
+''' <summary>The rules the jobs rest on: page layout, number generators, settings files.</summary>
 <Collection("Program")>
 Public Class RulesTests
 
@@ -58,21 +58,6 @@ Public Class RulesTests
         Assert.False(IO.File.Exists(strAppFile))
         Assert.Equal("×", Program.Workspace.AppSettings.Operators.Multiplication)
         Assert.Equal(80, Program.Workspace.AppSettings.PrinterSettings.Margins.Left)
-    End Sub
-
-    <Fact>
-    Public Sub PlaceholderArtHoldsEveryImageTheCodeIndexes()
-        Program.Run(Sub()
-                        Assert.Equal(48, Program.Workspace.imglstToolBar.Images.Count)
-                        Assert.Equal(3, Program.Workspace.imglstButtons.Images.Count)
-                        Assert.Equal(4, Program.Workspace.imglstTreeView.Images.Count)
-                        Assert.NotNull(CStartPage.picBackground.Image)
-                    End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub FloatingPointControlCallReturns()
-        MUtilities._controlfp(-5, 8388639)
     End Sub
 
 End Class

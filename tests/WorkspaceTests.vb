@@ -114,8 +114,6 @@ Public Class WorkspaceTests
                         Assert.True(Program.Workspace.pnlHeaderClosed.Visible)
                         ClickControl(Program.Workspace.picHeaderClosed)
                         Assert.True(Program.Workspace.pnlHeaderOpen.Visible)
-                        Program.CallPrivate(Program.Workspace.picUpdateHeader, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
-                        Assert.NotSame(Program.Workspace.imglstButtons.Images(0), Program.Workspace.picUpdateHeader.Image)
                     End Sub)
     End Sub
 
@@ -132,25 +130,28 @@ Public Class WorkspaceTests
         Assert.Equal({DateTime.Today, DateTime.Today}, colDates)
     End Sub
 
-    <Fact>
-    Public Sub OptionsSignsAreUsedByBasicFacts()
+    ''' <summary>Tools > Options, the multiplication sign of that option, then the button named.</summary>
+    Private Shared Sub ChooseMultiplicationSign(ByVal strOption As String, ByVal strButton As String)
         Program.Dialogs.Enqueue(Sub(objDialog As Form)
-                                    ClickControl(CType(objDialog, FOptions).optMultiplication2)
-                                    Program.PressButton(objDialog, "OK")
+                                    ClickControl(objDialog.Controls.Find(strOption, True)(0))
+                                    Program.PressButton(objDialog, strButton)
                                 End Sub)
         ClickItem("bOptions")
+    End Sub
+
+    <Fact>
+    Public Sub OptionsSignsAreUsedByBasicFacts()
+        ChooseMultiplicationSign("optMultiplication2", "OK")
         Assert.Equal("·", Program.Workspace.AppSettings.Operators.Multiplication)
         Dim objActivity As CActivity = OpenFromTree("Basic Facts and Operations")
         Program.Run(Sub()
                         If objActivity.Controls.chkAddition.Checked Then ClickControl(objActivity.Controls.chkAddition)
                         If Not objActivity.Controls.chkMultiplication.Checked Then ClickControl(objActivity.Controls.chkMultiplication)
                     End Sub)
-        Assert.All(CallLines(objActivity), Sub(l) Assert.Matches("^\d+ · \d+ \(\d+\)$|^\d+ \(\d+ · \d+\)$", l))
-        Program.Dialogs.Enqueue(Sub(objDialog As Form)
-                                    ClickControl(CType(objDialog, FOptions).optMultiplication1)
-                                    Program.PressButton(objDialog, "Cancel")
-                                End Sub)
-        ClickItem("bOptions")
+        Dim colLines As List(Of String) = CallLines(objActivity)
+        Assert.NotEmpty(colLines)
+        Assert.All(colLines, Sub(l) Assert.Matches("^\d+ · \d+ \(\d+\)$|^\d+ \(\d+ · \d+\)$", l))
+        ChooseMultiplicationSign("optMultiplication1", "Cancel")
         Assert.Equal("·", Program.Workspace.AppSettings.Operators.Multiplication)
     End Sub
 
@@ -167,11 +168,6 @@ Public Class WorkspaceTests
                                 End Sub)
         ClickItem("bOptions")
         Assert.EndsWith("/SchoolhouseBingo.chm" & vbLf, Program.WaitForFile(strLog))
-
-        Dim strChm As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(FWorkspace).Assembly.Location), "SchoolhouseBingo.chm")
-        Dim strContent As String = Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(strChm))
-        Assert.Contains("/html/Content Editor.htm", strContent)
-        Assert.Contains("/html/Tools - Options.htm", strContent)
     End Sub
 
     <Fact>

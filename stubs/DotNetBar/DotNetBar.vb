@@ -15,8 +15,6 @@ Namespace DevComponents.DotNetBar
 
     Public Enum eDockSide
         None
-        Left
-        Right
         Top
         Bottom
     End Enum
@@ -59,11 +57,10 @@ Namespace DevComponents.DotNetBar
 
         Private Sub FitBars(ByVal sender As Object, ByVal e As EventArgs)
             Dim intTotal As Integer = 0
-            Dim blnSideways As Boolean = (Dock = DockStyle.Left OrElse Dock = DockStyle.Right)
             For Each objBar As Control In Controls
-                intTotal += If(blnSideways, objBar.Width, objBar.Height)
+                intTotal += objBar.Height
             Next
-            If blnSideways Then Width = intTotal Else Height = intTotal
+            Height = intTotal
         End Sub
     End Class
 
@@ -117,8 +114,6 @@ Namespace DevComponents.DotNetBar
             Select Case side
                 Case eDockSide.Top : Return TopDockSite
                 Case eDockSide.Bottom : Return BottomDockSite
-                Case eDockSide.Left : Return LeftDockSite
-                Case eDockSide.Right : Return RightDockSite
             End Select
             Return Nothing
         End Function

@@ -318,7 +318,11 @@ Namespace Xceed.Grid
         Friend Sub TakeViewValue()
             Dim objViewCell As DataGridViewCell = ViewCell
             If objViewCell Is Nothing Then Exit Sub
-            _objValue = If(TypeOf objViewCell.Value Is DBNull, Nothing, objViewCell.Value)
+            If TypeOf objViewCell.Value Is DBNull Then
+                _objValue = Nothing
+            Else
+                _objValue = objViewCell.Value
+            End If
         End Sub
     End Class
 
@@ -481,14 +485,16 @@ Namespace Xceed.Grid
         Public ReadOnly Property CurrentRow As DataRow
             Get
                 Dim objCell As DataCell = CurrentCell
-                Return If(objCell Is Nothing, Nothing, objCell.Row)
+                If objCell Is Nothing Then Return Nothing
+                Return objCell.Row
             End Get
         End Property
 
         Public ReadOnly Property CurrentColumn As Column
             Get
                 Dim objCell As DataCell = CurrentCell
-                Return If(objCell Is Nothing, Nothing, Columns(objCell.Index))
+                If objCell Is Nothing Then Return Nothing
+                Return Columns(objCell.Index)
             End Get
         End Property
 
