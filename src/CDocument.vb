@@ -332,6 +332,7 @@ Public Class CDocument
             If Not [Global].NoPrinterInstalled Then
                 PageWidth = PrintDoc.DefaultPageSettings.Bounds.Width
                 PageHeight = PrintDoc.DefaultPageSettings.Bounds.Height
+                PaperSizeOnUnix()
             Else
                 ' These values use the Bounds unit, hundredths of an inch, giving 8.5 x 11 in.
                 PageWidth = 850
@@ -724,6 +725,7 @@ Public Class CDocument
                 'Update page height and width for later printing
                 PageWidth = PrintDoc.DefaultPageSettings.Bounds.Width
                 PageHeight = PrintDoc.DefaultPageSettings.Bounds.Height
+                PaperSizeOnUnix()
             End If
             _controlfp(-5, 8388639)
             Windows.Forms.Cursor.Current = Cursors.WaitCursor
@@ -779,7 +781,18 @@ Public Class CDocument
                 ' That is why PrintPages subtracts Margins.Left and Margins.Top from every page
                 ' coordinate built in CreateDocumentPages.
                 PrintDoc.OriginAtMargins = True
-                PrintDoc.Print()
+                ' Mono hands a landscape page to CUPS with its landscape option, which turns every
+                ' page after the first: there the page goes as portrait on the paper turned.
+                If Environment.OSVersion.Platform = PlatformID.Unix AndAlso PrintDoc.DefaultPageSettings.Landscape Then
+                    Dim objPaperSize As Printing.PaperSize = PrintDoc.DefaultPageSettings.PaperSize
+                    PrintDoc.DefaultPageSettings.PaperSize = New Printing.PaperSize(objPaperSize.PaperName, objPaperSize.Height, objPaperSize.Width)
+                    PrintDoc.DefaultPageSettings.Landscape = False
+                    PrintDoc.Print()
+                    PrintDoc.DefaultPageSettings.PaperSize = objPaperSize
+                    PrintDoc.DefaultPageSettings.Landscape = True
+                Else
+                    PrintDoc.Print()
+                End If
                 RemoveHandler PrintDoc.PrintPage, AddressOf PrintPages
             End If
             _controlfp(-5, 8388639)
@@ -787,6 +800,32 @@ Public Class CDocument
             HandleException(_strModuleName, ex, 0)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Mono's page Bounds leave the margins out, where Windows' are the whole paper, which the
+    ''' pages are laid out on: there the page is the paper, turned as the page is.
+    ''' </summary>
+    Private Sub PaperSizeOnUnix()
+        If Environment.OSVersion.Platform <> PlatformID.Unix Then Exit Sub
+        With PrintDoc.DefaultPageSettings
+            If .Landscape Then
+                PageWidth = .PaperSize.Height
+                PageHeight = .PaperSize.Width
+            Else
+                PageWidth = .PaperSize.Width
+                PageHeight = .PaperSize.Height
+            End If
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' A font for PrintPages. On Mono the printed page is drawn at 0.72 of its units, fonts
+    ''' included, so there the font is made larger by as much.
+    ''' </summary>
+    Private Function PrintFont(ByVal strName As String, ByVal sngSize As Single, ByVal eStyle As FontStyle) As Font
+        If Environment.OSVersion.Platform = PlatformID.Unix Then sngSize /= 0.72F
+        Return New Font(strName, sngSize, eStyle)
+    End Function
 
     Private Sub PrintPages(ByVal obj As Object, ByVal e As Printing.PrintPageEventArgs)
         Try
@@ -798,6 +837,16 @@ Public Class CDocument
 
             intHorizontalMargin = e.PageSettings.Margins.Left
             intVerticalMargin = e.PageSettings.Margins.Top
+            ' Mono applies no OriginAtMargins, so there the page is drawn from the paper's corner,
+            ' where its coordinates start. It places text drawn in Display units at 100/72 of its
+            ' place, so there the page is drawn in points scaled to hundredths of an inch, and
+            ' PrintFont makes up for the scale in the fonts.
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                intHorizontalMargin = 0
+                intVerticalMargin = 0
+                e.Graphics.PageUnit = GraphicsUnit.Point
+                e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+            End If
 
             Dim objStringFormat1 As New StringFormat()
             objStringFormat1.Alignment = StringAlignment.Center
@@ -814,13 +863,13 @@ Public Class CDocument
                         ' Only the second attempt reports a failure. If both fail, objTextFont
                         ' stays Nothing and the cell text DrawString below throws into the outer
                         ' handler.
-                        objTextFont = New Font(CardPageFont.Name, CardPageFont.Size, CardPageFont.Style)
+                        objTextFont = PrintFont(CardPageFont.Name, CardPageFont.Size, CardPageFont.Style)
                     Catch ex As Exception
 
                     End Try
                     'When zoom is set to 100% the following check is not necessary- so far only 50% has had problems
                     Try
-                        objTextFont = New Font(CardPageFont.Name, CardPageFont.Size, CardPageFont.Style)
+                        objTextFont = PrintFont(CardPageFont.Name, CardPageFont.Size, CardPageFont.Style)
                     Catch ex As Exception
                         HandleException(_strModuleName, ex, "LoadFont1")
                     End Try
@@ -836,7 +885,7 @@ Public Class CDocument
                     ' The header size follows the preview zoom, so at Zoom 0.5 it prints at 8
                     ' points, while cell text uses the unscaled page font.
                     sngFontSize = (16 * Zoom)
-                    objFont = New Font(.Font.Name, sngFontSize, .Font.Style)
+                    objFont = PrintFont(.Font.Name, sngFontSize, .Font.Style)
                     e.Graphics.DrawString(strValue, objFont, objBrush, objRectangleF, objStringFormat2)
                     For Each objTable As CTable In .Tables
                         'Draw table border
@@ -846,7 +895,7 @@ Public Class CDocument
                         ' The trial stamp is centred across each card table at 36 * Zoom points.
                         ' It is drawn before the grid lines and cell text, so they print over it.
                         sngFontSize = (36 * Zoom)
-                        objFont = New Font(.Font.Name, sngFontSize, .Font.Style)
+                        objFont = PrintFont(.Font.Name, sngFontSize, .Font.Style)
                         strValue = "Unlicensed Trial Version"
                         intX1 = objTable.Left - intHorizontalMargin
                         intY1 = objTable.Top - intVerticalMargin
@@ -889,7 +938,7 @@ Public Class CDocument
                             strValue = (objTable.Index + 1).ToString
                             objRectangleF = New RectangleF(intX1, intY1, intWidth, intHeight)
                             sngFontSize = intWidth * 0.6
-                            objFont = New Font(CardPageFont.Name, sngFontSize, CardPageFont.Style)
+                            objFont = PrintFont(CardPageFont.Name, sngFontSize, CardPageFont.Style)
                             e.Graphics.DrawString(strValue, objFont, objBrush, objRectangleF, objStringFormat1)
                         End If
                         'Draw text
@@ -905,13 +954,13 @@ Public Class CDocument
                     Next
                 Else
                     Try
-                        objTextFont = New Font(CallPageFont.Name, CallPageFont.Size, CallPageFont.Style)
+                        objTextFont = PrintFont(CallPageFont.Name, CallPageFont.Size, CallPageFont.Style)
                     Catch ex As Exception
 
                     End Try
                     'When zoom is set to 100% the following check is not necessary- so far only 50% has had problems
                     Try
-                        objTextFont = New Font(CallPageFont.Name, CallPageFont.Size, CallPageFont.Style)
+                        objTextFont = PrintFont(CallPageFont.Name, CallPageFont.Size, CallPageFont.Style)
                     Catch ex As Exception
                         HandleException(_strModuleName, ex, "LoadFont2")
                     End Try
@@ -925,7 +974,7 @@ Public Class CDocument
                     intHeight = .Header.Height
                     objRectangleF = New RectangleF(intX1, intY1, intWidth, intHeight)
                     sngFontSize = (16 * Zoom)
-                    objFont = New Font(.Font.Name, sngFontSize, .Font.Style)
+                    objFont = PrintFont(.Font.Name, sngFontSize, .Font.Style)
                     e.Graphics.DrawString(strValue, objFont, objBrush, objRectangleF, objStringFormat2)
                     ' Only the first table of a call page is printed.
                     For intIndex As Integer = 0 To 0
@@ -937,7 +986,7 @@ Public Class CDocument
                         ' The call page stamp is larger, 48 * Zoom points, across its single
                         ' table.
                         sngFontSize = (48 * Zoom)
-                        objFont = New Font(.Font.Name, sngFontSize, .Font.Style)
+                        objFont = PrintFont(.Font.Name, sngFontSize, .Font.Style)
                         strValue = "Unlicensed Trial Version"
                         intX1 = objTable.Left - intHorizontalMargin
                         intY1 = objTable.Top - intVerticalMargin

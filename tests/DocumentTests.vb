@@ -64,35 +64,62 @@ Public Class DocumentTests
         Assert.False(Program.Workspace.AppSettings.PrinterSettings.Landscape)
     End Sub
 
-    <Fact>
-    Public Sub PrintPrintsEveryPageWithTheTrialStamp()
-        Dim objActivity As CActivity = OpenFromTree("Roman Numerals")
-        Dim objPreview As New Drawing.Printing.PreviewPrintController
-        Program.Run(Sub()
-                        With objActivity.Document
-                            .CardPageFontColor = Color.Blue
-                            .CardPageLineColor = Color.Blue
-                            .CallPageFontColor = Color.Blue
-                            .CallPageLineColor = Color.Blue
-                            .PrintDoc.PrintController = objPreview
-                        End With
-                    End Sub)
+    ''' <summary>A word of a printed page and its box, in points from the paper's top left corner.</summary>
+    Private Structure PrintedWord
+        Public Text As String
+        Public Box As RectangleF
+    End Structure
+
+    ''' <summary>File > Print, OK; the words of each page of the PDF that the printer writes to ~/PDF.</summary>
+    Private Shared Function PrintToPdf() As List(Of List(Of PrintedWord))
+        Dim strFolder As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        IO.Directory.CreateDirectory(strFolder)
+        Dim colBefore As String() = IO.Directory.GetFiles(strFolder)
         Program.Dialogs.Enqueue(Sub(objDialog As Form) Program.PressButton(objDialog, "OK"))
         ClickItem("bPrint")
-        Dim colPages As Drawing.Printing.PreviewPageInfo() = objPreview.GetPreviewPageInfo()
-        Assert.Equal(objActivity.Document.Pages.Count, colPages.Length)
-        ' Everything on a page is blue but the gray trial stamp.
-        For Each objPage As Drawing.Printing.PreviewPageInfo In colPages
-            Dim objImage As Bitmap = CType(objPage.Image, Bitmap)
-            Dim intGray As Integer = 0
-            For intX As Integer = 0 To objImage.Width - 1 Step 2
-                For intY As Integer = 0 To objImage.Height - 1 Step 2
-                    Dim clrPixel As Color = objImage.GetPixel(intX, intY)
-                    If clrPixel.A > 0 AndAlso clrPixel.R = clrPixel.G AndAlso clrPixel.G = clrPixel.B AndAlso clrPixel.R < 200 Then intGray += 1
+        For intTry As Integer = 1 To 100
+            Threading.Thread.Sleep(300)
+            Dim strPdf As String = IO.Directory.GetFiles(strFolder).FirstOrDefault(Function(f) Not colBefore.Contains(f))
+            If strPdf Is Nothing Then Continue For
+            Dim objProcess As Process = Process.Start(New ProcessStartInfo("pdftotext", "-bbox """ & strPdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+            Dim strText As String = objProcess.StandardOutput.ReadToEnd()
+            objProcess.WaitForExit()
+            If objProcess.ExitCode <> 0 OrElse Not strText.Contains("</doc>") Then Continue For
+            Dim colPages As New List(Of List(Of PrintedWord))
+            For Each objMatch As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(strText, "<page |<word xMin=""([\d.]+)"" yMin=""([\d.]+)"" xMax=""([\d.]+)"" yMax=""([\d.]+)"">([^<]*)<")
+                If objMatch.Value = "<page " Then
+                    colPages.Add(New List(Of PrintedWord))
+                Else
+                    Dim sngValues As Single() = Enumerable.Range(1, 4).Select(Function(g) Single.Parse(objMatch.Groups(g).Value, Globalization.CultureInfo.InvariantCulture)).ToArray()
+                    colPages.Last().Add(New PrintedWord With {.Text = objMatch.Groups(5).Value, .Box = RectangleF.FromLTRB(sngValues(0), sngValues(1), sngValues(2), sngValues(3))})
+                End If
+            Next
+            Return colPages
+        Next
+        Throw New TimeoutException("The printer wrote no PDF.")
+    End Function
+
+    <Fact>
+    Public Sub PrintPrintsEveryPageAsPreviewedWithTheTrialStamp()
+        Dim objActivity As CActivity = OpenFromTree("Traditional Bingo")
+        For Each strOrientation As String In {"radio_portrait", "radio_landscape"}
+            SetUpPage(strOrientation)
+            Dim colPages As List(Of List(Of PrintedWord)) = PrintToPdf()
+            Assert.Equal(objActivity.Document.Pages.Count, colPages.Count)
+            For intPage As Integer = 0 To colPages.Count - 1
+                Dim objPage As CDocumentPage = objActivity.Document.Pages(intPage)
+                Dim colWords As List(Of PrintedWord) = colPages(intPage)
+                Assert.Equal(objPage.Tables.Count, colWords.Where(Function(w) w.Text = "Unlicensed").Count())
+                ' Each cell's text prints in its cell, at the page's font size: one hundredth of an
+                ' inch of the preview is 0.72 points.
+                For Each objCell As CCell In objPage.Tables.Cast(Of CTable).SelectMany(Function(t) t.Cells.Cast(Of CCell))
+                    Dim objBox As New RectangleF(objCell.Left * 0.72F, objCell.Top * 0.72F, objCell.Width * 0.72F, objCell.Height * 0.72F)
+                    Assert.True(colWords.Any(Function(w) w.Text = objCell.Text.Split(" "c)(0) AndAlso objBox.Contains(w.Box) AndAlso w.Box.Height > objPage.Font.Size * 0.9F),
+                                strOrientation & ", page " & (intPage + 1) & ": " & objCell.Text)
                 Next
             Next
-            Assert.True(intGray > 50, "no trial stamp on a page")
         Next
+        SetUpPage("radio_portrait")
     End Sub
 
 End Class
