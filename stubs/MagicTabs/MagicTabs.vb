@@ -121,8 +121,8 @@ Namespace Crownwood.Magic.Controls
                 AddHandler objTab.Click, AddressOf Tab_Click
                 _objTabStrip.Items.Add(objTab)
             Next
-            ' Added again after the tabs: Mono's flow layout keeps the placement an item was last given, and
-            ' adding it gives it a place on the strip.
+            ' Added again after the tabs: Mono's flow layout keeps the placement an item was last
+            ' given, and adding it gives it a place on the strip.
             _objTabStrip.Items.Add(_objCloseButton)
         End Sub
 
