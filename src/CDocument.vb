@@ -818,15 +818,6 @@ Public Class CDocument
         End With
     End Sub
 
-    ''' <summary>
-    ''' A font for PrintPages. On Mono the printed page is drawn at 0.72 of its units, fonts
-    ''' included, so there the font is made larger by as much.
-    ''' </summary>
-    Private Function PrintFont(ByVal strName As String, ByVal sngSize As Single, ByVal eStyle As FontStyle) As Font
-        If Environment.OSVersion.Platform = PlatformID.Unix Then sngSize /= 0.72F
-        Return New Font(strName, sngSize, eStyle)
-    End Function
-
     Private Sub PrintPages(ByVal obj As Object, ByVal e As Printing.PrintPageEventArgs)
         Try
             _controlfp(-5, 8388639)
@@ -839,8 +830,7 @@ Public Class CDocument
             intVerticalMargin = e.PageSettings.Margins.Top
             ' Mono applies no OriginAtMargins, so there the page is drawn from the paper's corner,
             ' where its coordinates start. It places text drawn in Display units at 100/72 of its
-            ' place, so there the page is drawn in points scaled to hundredths of an inch, and
-            ' PrintFont makes up for the scale in the fonts.
+            ' place, so there the page is drawn in points scaled to hundredths of an inch.
             If Environment.OSVersion.Platform = PlatformID.Unix Then
                 intHorizontalMargin = 0
                 intVerticalMargin = 0
@@ -863,13 +853,13 @@ Public Class CDocument
                         ' Only the second attempt reports a failure. If both fail, objTextFont
                         ' stays Nothing and the cell text DrawString below throws into the outer
                         ' handler.
-                        objTextFont = PrintFont(CardPageFont.Name, CardPageFont.Size, CardPageFont.Style)
+                        objTextFont = New Font(CardPageFont.Name, CardPageFont.Size, CardPageFont.Style)
                     Catch ex As Exception
 
                     End Try
                     'When zoom is set to 100% the following check is not necessary- so far only 50% has had problems
                     Try
-                        objTextFont = PrintFont(CardPageFont.Name, CardPageFont.Size, CardPageFont.Style)
+                        objTextFont = New Font(CardPageFont.Name, CardPageFont.Size, CardPageFont.Style)
                     Catch ex As Exception
                         HandleException(_strModuleName, ex, "LoadFont1")
                     End Try
@@ -885,7 +875,7 @@ Public Class CDocument
                     ' The header size follows the preview zoom, so at Zoom 0.5 it prints at 8
                     ' points, while cell text uses the unscaled page font.
                     sngFontSize = (16 * Zoom)
-                    objFont = PrintFont(.Font.Name, sngFontSize, .Font.Style)
+                    objFont = New Font(.Font.Name, sngFontSize, .Font.Style)
                     e.Graphics.DrawString(strValue, objFont, objBrush, objRectangleF, objStringFormat2)
                     For Each objTable As CTable In .Tables
                         'Draw table border
@@ -895,7 +885,7 @@ Public Class CDocument
                         ' The trial stamp is centred across each card table at 36 * Zoom points.
                         ' It is drawn before the grid lines and cell text, so they print over it.
                         sngFontSize = (36 * Zoom)
-                        objFont = PrintFont(.Font.Name, sngFontSize, .Font.Style)
+                        objFont = New Font(.Font.Name, sngFontSize, .Font.Style)
                         strValue = "Unlicensed Trial Version"
                         intX1 = objTable.Left - intHorizontalMargin
                         intY1 = objTable.Top - intVerticalMargin
@@ -938,7 +928,7 @@ Public Class CDocument
                             strValue = (objTable.Index + 1).ToString
                             objRectangleF = New RectangleF(intX1, intY1, intWidth, intHeight)
                             sngFontSize = intWidth * 0.6
-                            objFont = PrintFont(CardPageFont.Name, sngFontSize, CardPageFont.Style)
+                            objFont = New Font(CardPageFont.Name, sngFontSize, CardPageFont.Style)
                             e.Graphics.DrawString(strValue, objFont, objBrush, objRectangleF, objStringFormat1)
                         End If
                         'Draw text
@@ -954,13 +944,13 @@ Public Class CDocument
                     Next
                 Else
                     Try
-                        objTextFont = PrintFont(CallPageFont.Name, CallPageFont.Size, CallPageFont.Style)
+                        objTextFont = New Font(CallPageFont.Name, CallPageFont.Size, CallPageFont.Style)
                     Catch ex As Exception
 
                     End Try
                     'When zoom is set to 100% the following check is not necessary- so far only 50% has had problems
                     Try
-                        objTextFont = PrintFont(CallPageFont.Name, CallPageFont.Size, CallPageFont.Style)
+                        objTextFont = New Font(CallPageFont.Name, CallPageFont.Size, CallPageFont.Style)
                     Catch ex As Exception
                         HandleException(_strModuleName, ex, "LoadFont2")
                     End Try
@@ -974,7 +964,7 @@ Public Class CDocument
                     intHeight = .Header.Height
                     objRectangleF = New RectangleF(intX1, intY1, intWidth, intHeight)
                     sngFontSize = (16 * Zoom)
-                    objFont = PrintFont(.Font.Name, sngFontSize, .Font.Style)
+                    objFont = New Font(.Font.Name, sngFontSize, .Font.Style)
                     e.Graphics.DrawString(strValue, objFont, objBrush, objRectangleF, objStringFormat2)
                     ' Only the first table of a call page is printed.
                     For intIndex As Integer = 0 To 0
@@ -986,7 +976,7 @@ Public Class CDocument
                         ' The call page stamp is larger, 48 * Zoom points, across its single
                         ' table.
                         sngFontSize = (48 * Zoom)
-                        objFont = PrintFont(.Font.Name, sngFontSize, .Font.Style)
+                        objFont = New Font(.Font.Name, sngFontSize, .Font.Style)
                         strValue = "Unlicensed Trial Version"
                         intX1 = objTable.Left - intHorizontalMargin
                         intY1 = objTable.Top - intVerticalMargin

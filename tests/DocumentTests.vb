@@ -114,7 +114,7 @@ Public Class DocumentTests
                 ' inch of the preview is 0.72 points.
                 For Each objCell As CCell In objPage.Tables.Cast(Of CTable).SelectMany(Function(t) t.Cells.Cast(Of CCell))
                     Dim objBox As New RectangleF(objCell.Left * 0.72F, objCell.Top * 0.72F, objCell.Width * 0.72F, objCell.Height * 0.72F)
-                    Assert.True(colWords.Any(Function(w) w.Text = objCell.Text.Split(" "c)(0) AndAlso objBox.Contains(w.Box) AndAlso w.Box.Height > objPage.Font.Size * 0.9F),
+                    Assert.True(colWords.Any(Function(w) w.Text = objCell.Text.Split(" "c)(0) AndAlso objBox.Contains(w.Box) AndAlso w.Box.Height > objPage.Font.Size * 0.8F AndAlso w.Box.Height < objPage.Font.Size * 1.1F),
                                 strOrientation & ", page " & (intPage + 1) & ": " & objCell.Text)
                 Next
             Next
