@@ -428,10 +428,10 @@ Public Class CActivity
   Public Sub ApplyActivityData(ByVal strFilePath As String)
     Try
       Dim objActivityData As New CActivityData
-      Dim xmlTextReader As New System.IO.StreamReader(strFilePath)
-      Dim xmlSerializer As New XmlSerializer(GetType(CActivityData))
-      objActivityData = xmlSerializer.Deserialize(xmlTextReader)
-      xmlTextReader.Close()
+      Using xmlTextReader As New System.IO.StreamReader(strFilePath)
+        Dim xmlSerializer As New XmlSerializer(GetType(CActivityData))
+        objActivityData = xmlSerializer.Deserialize(xmlTextReader)
+      End Using
       objActivityData.ApplySettings(Me)
     Catch ex As Exception
       MExceptionHandler.HandleException(_strModuleName, ex)
@@ -522,7 +522,9 @@ Public Class CActivity
         Controls.picPage.Width = Document.PageWidth * Document.Zoom
         Controls.picPage.Height = Document.PageHeight * Document.Zoom
       End If
-      ' Graphics.FromImage needs picPage.Image, so GetImage runs before it.
+      ' Graphics.FromImage needs picPage.Image, so GetImage runs before it. The old Graphics is
+      ' released first, while its image still stands.
+      If MyGraphics IsNot Nothing Then MyGraphics.Dispose()
       Controls.GetImage()
       MyGraphics = Graphics.FromImage(Controls.picPage.Image)
     Catch ex As Exception

@@ -130,9 +130,11 @@ Public Class CActivityData
 
                 'apply settings controls
                 Workspace.cboFonts.Text = CardPageFontName
-                Workspace.cboFonts.Text = CardPageFontSize
+                Workspace.cboFontSize.Text = CardPageFontSize
                 ' A style not matched here, such as one that includes Underline, is rebuilt as
-                ' Regular.
+                ' Regular, with both buttons unchecked.
+                Workspace.btnBold.Checked = False
+                Workspace.btnItalic.Checked = False
                 Select Case CardPageFontStyle
                     Case "Bold"
                         Workspace.btnBold.Checked = True

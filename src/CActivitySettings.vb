@@ -214,10 +214,12 @@ Public Sub ApplySettings(ByVal objParent As Object)
     Try
         With objParent
             Workspace.cboFonts.Text = CardPageFont.Name
-            Workspace.cboFonts.Text = CType(CardPageFont.Size, String)
-            ' Only the card page style drives the Bold and Italic buttons, and only ever sets
-            ' them to True. Any other style string, including those with Underline or
-            ' Strikeout, becomes Regular.
+            Workspace.cboFontSize.Text = CType(CardPageFont.Size, String)
+            ' Only the card page style drives the Bold and Italic buttons, which start unchecked.
+            ' Any other style string, including those with Underline or Strikeout, becomes
+            ' Regular.
+            Workspace.btnBold.Checked = False
+            Workspace.btnItalic.Checked = False
             Select Case CardPageFont.Style
                 Case "Bold"
                     Workspace.btnBold.Checked = True

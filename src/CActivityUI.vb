@@ -92,8 +92,11 @@ Public Class CActivityUI
 	End Sub
 
 	Public Sub GetImage()
-		' Replaces the preview image with a blank 24-bit bitmap the current size of picPage.
+		' Replaces the preview image with a blank 24-bit bitmap the current size of picPage, and
+		' releases the one it replaces.
+		Dim objOldImage As Image = picPage.Image
 		picPage.Image = New Bitmap(picPage.Width, picPage.Height, PixelFormat.Format24bppRgb)
+		If objOldImage IsNot Nothing Then objOldImage.Dispose()
 	End Sub
 
 	''' <summary>

@@ -106,6 +106,7 @@ Public Class CCustomUI
 
         ' Modal: the click handler waits here until the grid window closes.
         frmDataGrid.ShowDialog()
+        frmDataGrid.Dispose()
 
     End Sub
 

@@ -107,6 +107,7 @@ Public Class CEditModeUI
 
         ' Shown modally, so nothing after this runs until the grid closes.
         frmDataGrid.ShowDialog()
+        frmDataGrid.Dispose()
 
     End Sub
 

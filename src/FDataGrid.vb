@@ -347,6 +347,8 @@ Public Class FDataGrid
                         If intEndPos = -1 Then intEndPos = strRecord.Length
                         If intEndPos <> intStartPos Then
                             strBuffer = strRecord.Substring(intStartPos, (intEndPos - intStartPos))
+                        Else
+                            strBuffer = ""
                         End If
                         If (intCell) = 0 Then intColumnArray(intCount) = strBuffer
                         If (intCell) = 3 Then intPairArray(intCount) = strBuffer
@@ -372,6 +374,8 @@ Public Class FDataGrid
                         If intDelimiterPos = -1 Then intDelimiterPos = strRecord.Length
                         If intDelimiterPos <> intLoopEnd Then
                             strValue = strRecord.Substring(intLoopEnd, (intDelimiterPos - intLoopEnd))
+                        Else
+                            strValue = ""
                         End If
                         If (intColumn) = 0 Then intColumnArray(intCount) = strValue
                         If (intColumn) = 1 Then intPairArray(intCount) = strValue

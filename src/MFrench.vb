@@ -86,7 +86,7 @@ Module MFrench
 
             i += 1
             VocabData(i).Question = "noir"
-            VocabData(i).Answer = "violet"
+            VocabData(i).Answer = "black"
 
             i += 1
             VocabData(i).Question = "blanc"

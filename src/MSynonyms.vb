@@ -509,8 +509,8 @@ Module MSynonyms
             VocabData(iIndex).Question = "activate"
             VocabData(iIndex).Answer = "start"
             iIndex = iIndex + 1
-            VocabData(iIndex).Answer = "actor"
-            VocabData(iIndex).Question = "entertainer"
+            VocabData(iIndex).Question = "actor"
+            VocabData(iIndex).Answer = "entertainer"
             iIndex = iIndex + 1
             VocabData(iIndex).Question = "adage"
             VocabData(iIndex).Answer = "saying"
@@ -1487,7 +1487,7 @@ Module MSynonyms
             VocabData(iIndex).Answer = "gasp"
             iIndex = iIndex + 1
             VocabData(iIndex).Question = "panicky"
-            VocabData(iIndex).Answer = "publication"
+            VocabData(iIndex).Answer = "frightened"
             iIndex = iIndex + 1
             VocabData(iIndex).Question = "pandemonium"
             VocabData(iIndex).Answer = "noise"

@@ -223,7 +223,7 @@ Public Class CNumberPairGenerator
 				intFirstRange = intFirstNumberLengthHigh - intFirstNumberLengthLow
 
 				intSecondNumberLengthLow = strSecondValueLowRange.Length
-				If blnFirstValueNegative = True Then
+				If blnSecondValueNegative = True Then
 					'Decrement by 1 to account for the minus sign.
 					intSecondNumberLengthLow -= 1
 				End If
@@ -247,7 +247,7 @@ Public Class CNumberPairGenerator
 						objNumber.Number1 = CLng(Int((FirstValueHighRange / Math.Pow(10, lngNumberLength - 1) - FirstValueLowRange + 1) * Rnd() + FirstValueLowRange))
 					End If
 
-					If blnFirstValueNegative Then
+					If blnSecondValueNegative Then
 						objNumber.Number2 = CLng(Int((SecondValueHighRange - SecondValueLowRange + 1) * Rnd()) + SecondValueLowRange)
 					Else
 						lngNumberLength = CLng(Int(intSecondRange * Rnd()) + 1)
@@ -356,7 +356,7 @@ Public Class CNumberPairGenerator
 				intFirstRange = intFirstNumberLengthHigh - intFirstNumberLengthLow
 
 				intSecondNumberLengthLow = strSecondValueLowRange.Length
-				If blnFirstValueNegative = True Then
+				If blnSecondValueNegative = True Then
 					'Decrement by 1 to account for the minus sign.
 					intSecondNumberLengthLow -= 1
 				End If
@@ -377,7 +377,7 @@ Public Class CNumberPairGenerator
 						objNumber.Number1 = CLng(Int((FirstValueHighRange / Math.Pow(10, lngNumberLength - 1) - FirstValueLowRange + 1) * Rnd() + FirstValueLowRange))
 					End If
 
-					If blnFirstValueNegative Then
+					If blnSecondValueNegative Then
 						objNumber.Number2 = CLng(Int((SecondValueHighRange - SecondValueLowRange + 1) * Rnd()) + SecondValueLowRange)
 					Else
 						lngNumberLength = CLng(Int(intSecondRange * Rnd()) + 1)
@@ -385,10 +385,11 @@ Public Class CNumberPairGenerator
 					End If
 
 					' Keeps Number2 below Number1 so the difference is positive. The redraw uses
-					' FirstValueLowRange as its low bound. When Number1 equals FirstValueLowRange,
-					' Number2 becomes equal to it and the difference is 0.
+					' SecondValueLowRange as its low bound, or Number1 where that is lower. When
+					' Number1 is not above that bound, Number2 becomes equal to it and the
+					' difference is 0.
 					If objNumber.Number2 >= objNumber.Number1 Then
-						objNumber.Number2 = Int((objNumber.Number1 - FirstValueLowRange) * Rnd()) + FirstValueLowRange
+						objNumber.Number2 = Int((objNumber.Number1 - Math.Min(SecondValueLowRange, objNumber.Number1)) * Rnd()) + Math.Min(SecondValueLowRange, objNumber.Number1)
 					End If
 					If Me.LimitDifferences Then
 						If objNumber.Number1 - objNumber.Number2 > Me.DifferenceLimit Then
@@ -402,9 +403,9 @@ Public Class CNumberPairGenerator
 						If objNumber.Number1 - objNumber.Number2 > 9 Then
 							intLowerNumber = CInt(objNumber.Number1 - 9)
 							' Moves Number2 into the range Number1 - 9 to 9. With Number1 15 it
-							' becomes 6 to 9, a difference of 6 to 9. The difference stays at most
-							' 9 only while Number1 is 19 or less.
-							objNumber.Number2 = CLng(Int((10 - intLowerNumber) * Rnd()) + intLowerNumber)
+							' becomes 6 to 9, a difference of 6 to 9. From Number1 19 on, that
+							' range is Number1 - 9 alone, a difference of 9.
+							objNumber.Number2 = CLng(Int((Math.Max(9, intLowerNumber) + 1 - intLowerNumber) * Rnd()) + intLowerNumber)
 						End If
 					End If
 
@@ -494,7 +495,7 @@ Public Class CNumberPairGenerator
 				intFirstRange = intFirstNumberLengthHigh - intFirstNumberLengthLow
 
 				intSecondNumberLengthLow = strSecondValueLowRange.Length
-				If blnFirstValueNegative = True Then
+				If blnSecondValueNegative = True Then
 					'Decrement by 1 to account for the minus sign.
 					intSecondNumberLengthLow -= 1
 				End If
@@ -515,7 +516,7 @@ Public Class CNumberPairGenerator
 						objNumber.Number1 = CLng(Int((FirstValueHighRange / Math.Pow(10, lngNumberLength - 1) - FirstValueLowRange + 1) * Rnd() + FirstValueLowRange))
 					End If
 
-					If blnFirstValueNegative Then
+					If blnSecondValueNegative Then
 						objNumber.Number2 = CLng(Int((SecondValueHighRange - SecondValueLowRange + 1) * Rnd()) + SecondValueLowRange)
 					Else
 						lngNumberLength = CLng(Int(intSecondRange * Rnd()) + 1)

@@ -86,6 +86,8 @@ Public Class ActivityTests
 
     <Fact>
     Public Sub VocabularyActivitiesTakeTheirPairsFromTheirModule()
+        ' A pair each that a list holds, where the word lists had a wrong answer.
+        Dim colKnownPairs As New Dictionary(Of String, String) From {{"French - English", "noir (black)"}, {"Synonyms", "panicky (frightened)"}}
         Dim colModules As New Dictionary(Of String, Action) From {
             {"Antonyms", AddressOf MAntonyms.GetVocabData}, {"Synonyms", AddressOf MSynonyms.GetVocabData},
             {"French - English", AddressOf MFrench.GetVocabData}, {"Countries and Capitals", AddressOf MCountriesCapitals.GetVocabData},
@@ -101,6 +103,7 @@ Public Class ActivityTests
                                 Next
                             Next
                         End Sub)
+            If colKnownPairs.ContainsKey(objModule.Key) Then Assert.Contains(colKnownPairs(objModule.Key), colPairs)
             Dim colAnswers As HashSet(Of String) = New HashSet(Of String)(colPairs.Select(Function(p) p.Substring(p.LastIndexOf(" (") + 2).TrimEnd(")"c)))
             For Each strLine As String In CallLines(objActivity)
                 Assert.Contains(strLine, colPairs)
