@@ -787,9 +787,12 @@ Public Class CDocument
                     Dim objPaperSize As Printing.PaperSize = PrintDoc.DefaultPageSettings.PaperSize
                     PrintDoc.DefaultPageSettings.PaperSize = New Printing.PaperSize(objPaperSize.PaperName, objPaperSize.Height, objPaperSize.Width)
                     PrintDoc.DefaultPageSettings.Landscape = False
-                    PrintDoc.Print()
-                    PrintDoc.DefaultPageSettings.PaperSize = objPaperSize
-                    PrintDoc.DefaultPageSettings.Landscape = True
+                    Try
+                        PrintDoc.Print()
+                    Finally
+                        PrintDoc.DefaultPageSettings.PaperSize = objPaperSize
+                        PrintDoc.DefaultPageSettings.Landscape = True
+                    End Try
                 Else
                     PrintDoc.Print()
                 End If
@@ -797,6 +800,7 @@ Public Class CDocument
             End If
             _controlfp(-5, 8388639)
         Catch ex As Exception
+            RemoveHandler PrintDoc.PrintPage, AddressOf PrintPages
             HandleException(_strModuleName, ex, 0)
         End Try
     End Sub

@@ -51,6 +51,7 @@ Public Class FExceptions
             End If
 
         Catch
+            If pzFileStream IsNot Nothing Then pzFileStream.Close()
         End Try
 
     End Sub

@@ -139,7 +139,7 @@ Partial Friend Class FWorkspace
                 ' to the start page.
                 Dim objPrintSettings As New Printing.PrinterSettings
                 ' PrinterSettings reports this literal name when Windows has no default printer.
-                ' The flag is only ever set to True here and never cleared.
+                ' The flag is only ever set to True, here and in the catch, and never cleared.
                 If objPrintSettings.PrinterName = "<no default printer>" Then
                     [Global].NoPrinterInstalled = True
                 End If
@@ -147,6 +147,7 @@ Partial Friend Class FWorkspace
                 'Failure indicates that there is no default printer
                 ' installed so remember to avoid any calls to printing
                 ' that may generate an exception.
+                [Global].NoPrinterInstalled = True
                 HandleException(Me.Name, excError, 1432)
             End Try
             ' to solve the problem with FString access violation when checking the printer

@@ -138,10 +138,12 @@ Partial Friend Class FWorkspace
         Try
             ' Main window
             AppSettings.MainWindow.WindowState = CInt(WindowState)
-            AppSettings.MainWindow.Size.Height = Me.Height
-            AppSettings.MainWindow.Size.Width = Me.Width
-            AppSettings.MainWindow.Location.Left = Me.Left
-            AppSettings.MainWindow.Location.Top = Me.Top
+            ' A minimized window keeps its place on the screen in RestoreBounds.
+            Dim objBounds As Rectangle = If(WindowState = FormWindowState.Minimized, RestoreBounds, Bounds)
+            AppSettings.MainWindow.Size.Height = objBounds.Height
+            AppSettings.MainWindow.Size.Width = objBounds.Width
+            AppSettings.MainWindow.Location.Left = objBounds.Left
+            AppSettings.MainWindow.Location.Top = objBounds.Top
 
             ' Header
             AppSettings.Header.Text = txtHeader.Text

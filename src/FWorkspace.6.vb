@@ -37,9 +37,9 @@ Partial Friend Class FWorkspace
 
 					LoadingSavedActivity = True
 
-					' Both loading flags are set before LoadActivity and cleared only after
-					' Generate, MenuUpdate and the focus call. If any step throws, the catch
-					' reports it and the flags stay set.
+					' Both loading flags are set before LoadActivity and cleared after Generate,
+					' MenuUpdate and the focus call. If any step throws, the catch clears them
+					' and reports it.
 					LoadingActivity = True
 
 					LoadActivity("Edit", strFileName, strFilePath)
@@ -63,6 +63,9 @@ Partial Friend Class FWorkspace
 				End If
 			End If
 		Catch ex As Exception
+			LoadingSavedActivity = False
+			LoadingActivity = False
+			BlockToolbarEvents = False
 			HandleException(Me.Name, ex, 0)
 		End Try
 	End Sub
@@ -151,8 +154,9 @@ Partial Friend Class FWorkspace
 	Private Sub pnlHideRightTitle_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnlHideRightTitle.Paint
 		Try
 			e.Graphics.RotateTransform(90)
-			Dim font As New Font(pnlHideRightTitle.Font, FontStyle.Regular)
-			e.Graphics.DrawString("Activities", font, New Pen(pnlHideRightTitle.ForeColor).Brush, 18, -18)
+			Using font As New Font(pnlHideRightTitle.Font, FontStyle.Regular), objBrush As New SolidBrush(pnlHideRightTitle.ForeColor)
+				e.Graphics.DrawString("Activities", font, objBrush, 18, -18)
+			End Using
 		Catch ex As Exception
 			HandleException(Me.Name, ex, 0)
 

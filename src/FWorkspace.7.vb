@@ -91,6 +91,8 @@ Partial Friend Class FWorkspace
 
             Cursor.Current = Cursors.Default
         Catch ex As Exception
+            LoadingActivity = False
+            Cursor.Current = Cursors.Default
             HandleException(Me.Name, ex, 0)
         End Try
     End Sub

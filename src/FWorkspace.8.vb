@@ -129,6 +129,7 @@ Partial Friend Class FWorkspace
 		Try
 			Dim frmCalendar As New FCalendar
 			frmCalendar.ShowDialog()
+			frmCalendar.Dispose()
 		Catch exp As System.Exception
             MExceptionHandler.HandleException(Me.Name, exp, 0)
 		End Try
@@ -137,6 +138,7 @@ Partial Friend Class FWorkspace
 		Try
 			Dim frmOptions As New FOptions
 			frmOptions.ShowDialog()
+			frmOptions.Dispose()
 		Catch exp As System.Exception
             MExceptionHandler.HandleException(Me.Name, exp, 0)
 		End Try
@@ -166,6 +168,7 @@ Partial Friend Class FWorkspace
 		Try
 			Dim frmAbout As New FAbout
 			frmAbout.ShowDialog()
+			frmAbout.Dispose()
 		Catch exp As System.Exception
             MExceptionHandler.HandleException(Me.Name, exp, 0)
 		End Try
@@ -272,6 +275,7 @@ Partial Friend Class FWorkspace
                 myFontConverter = New System.Drawing.Font(strFontName, intFontSize, myFontStyle)
             Catch exp As System.Exception
                 MExceptionHandler.HandleException(Me.Name, exp, 2784)
+                Exit Sub
             End Try
             With ActiveActivity.Document
                 If .Pages(.CurrentPage).PageType = "cardpage" Then

@@ -43,6 +43,7 @@ Module MExceptionHandler
             dlgException.txtException.Text += strMessage
             ' Blocks until the user closes the dialog, so the caller resumes only after that.
             dlgException.ShowDialog()
+            dlgException.Dispose()
 
         Finally
         End Try

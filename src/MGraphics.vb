@@ -218,7 +218,7 @@ Module MGraphics
                     objGraphics.DrawLine(objPen, intLeft, intTop, intRight, intBottom)
 
                 Next
-                objGraphics.DrawLine(objPen, intLeft, intTop, intRight, intBottom)
+                If .Rows.Count > 1 Then objGraphics.DrawLine(objPen, intLeft, intTop, intRight, intBottom)
                 'draw vertical table lines
                 For i = 1 To .Cols.Count - 1
                     ' As on card pages, vertical lines start at row 1's top.

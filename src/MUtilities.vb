@@ -20,7 +20,7 @@ Module MUtilities
       blnTimeElapsed = False
       objTimer.Enabled = True
 
-      While Not blnTimeElapsed
+      While Not Threading.Volatile.Read(blnTimeElapsed)
       End While
 
     Catch ex As Exception

@@ -94,6 +94,14 @@ Public Class WorkspaceTests
         ClickItem("bLineColorDialog")
         Assert.Equal(Color.Red.ToArgb, objActivity.Document.CallPageLineColor.ToArgb)
         Assert.Equal(Color.Black.ToArgb, objActivity.Document.CardPageLineColor.ToArgb)
+        ' A size that makes no font is reported once, and the page keeps its font.
+        Dim colReports As List(Of String) = Program.RunForReports(Sub()
+                                                                       Dim objCombo As ComboBox = CType(FindItem("bFontSize"), ToolStripComboBox).ComboBox
+                                                                       objCombo.Text = "0"
+                                                                       Program.CallPrivate(objCombo, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                                                                   End Sub)
+        Assert.Single(colReports)
+        Assert.Equal(14.0F, objActivity.Document.CallPageFont.Size)
     End Sub
 
     <Fact>
