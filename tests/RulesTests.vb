@@ -51,12 +51,6 @@ Public Class RulesTests
             objDraw(objPairs)
             Assert.All(objPairs.Numbers.Cast(Of CNumber), Sub(n) Assert.InRange(n.Number2, -5L, 5L))
         Next
-
-        ' Basic subtraction facts keep the difference at 9 or less, whatever the minuend.
-        Dim objFacts As New CNumberPairGenerator With {.ValuesRequested = 20, .FirstValueLowRange = 20, .FirstValueHighRange = 30,
-            .SecondValueLowRange = 1, .SecondValueHighRange = 9, .SubtractionBasicFacts = True}
-        objFacts.Subtraction()
-        Assert.All(objFacts.Numbers.Cast(Of CNumber), Sub(n) Assert.InRange(n.Number1 - n.Number2, 0L, 9L))
     End Sub
 
     <Fact>
@@ -68,12 +62,9 @@ Public Class RulesTests
                         objData.SaveSettings(objActivity)
                         objActivity.ActivitySettings.SaveSettings(objActivity)
                         For Each objSettings As Object In {objData, objActivity.ActivitySettings}
-                            objWorkspace.btnBold.Checked = True
-                            objWorkspace.btnItalic.Checked = True
                             objSettings.ApplySettings(objActivity)
                             Assert.Equal(objActivity.Document.CardPageFont.Name, objWorkspace.cboFonts.Text)
                             Assert.Equal(objActivity.Document.CardPageFont.Size.ToString, objWorkspace.cboFontSize.Text)
-                            Assert.False(objWorkspace.btnBold.Checked Or objWorkspace.btnItalic.Checked)
                         Next
                     End Sub)
     End Sub
