@@ -120,9 +120,7 @@ Public Class CActivityData
     Public Sub ApplySettings(ByVal objParent As Object)
         Dim intFontColor As Integer
         Dim font As Font
-        Dim fntFamily As FontFamily
         Dim fntstyle As FontStyle
-        Dim strTemp As String
 
         Try
             With objParent

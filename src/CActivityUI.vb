@@ -5,7 +5,6 @@ Imports System.Drawing.Imaging
 Imports System.Drawing.Text
 Imports System.Drawing.Drawing2D
 Imports System.Windows.Forms
-Imports MagicLibrary
 
 Imports Xceed.Grid
 Imports Xceed.Grid.Editors

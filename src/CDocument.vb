@@ -426,7 +426,7 @@ Public Class CDocument
         Try
             ' A VB array bound is the upper index, so intRandomNumbers has intDataColumnItems + 1
             ' entries.
-            Dim intRow As Integer = 0, intDataColumnItem As Integer = 0, intCol As Integer = 0, objTable As CTable, objCell As CCell, objDataColumns As CDataColumnCollection, objDocumentPage As CDocumentPage, objDataColumn As CDataColumn, objSubDataColumns As CDataColumnCollection, strTest As String, objRandomGenerator As New CRandomGenerator, intRandomNumbers() As Integer = New Integer(intDataColumnItems) {}
+            Dim intRow As Integer = 0, intDataColumnItem As Integer = 0, intCol As Integer = 0, objTable As CTable, objDataColumns As CDataColumnCollection, objDocumentPage As CDocumentPage, objSubDataColumns As CDataColumnCollection, objRandomGenerator As New CRandomGenerator, intRandomNumbers() As Integer = New Integer(intDataColumnItems) {}
 
             objDataColumns = Me.Parent.DataColumns
             objSubDataColumns = Me.Parent.SubDataColumns
@@ -455,8 +455,6 @@ Public Class CDocument
                                 'Random questions and answers
                                 For intRow = 5 To 25 Step 5
                                     .Cells(intRow).Text = objSubDataColumns(0).DataItems(intRandomNumbers(intDataColumnItem)).Answer
-                                    strTest = intRandomNumbers(intDataColumnItem).ToString
-                                    strTest = .Cells(intRow).Text
                                     intDataColumnItem += 1
                                 Next
                                 objRandomGenerator.RandomNumbers(intRandomNumbers)
@@ -540,8 +538,8 @@ Public Class CDocument
 
     Public Sub CallCaptions(ByVal intDataColumnItems As Integer, ByVal intTotalDataColumnItems As Integer)
         Try
-            Dim intRow As Integer = 0, intCol As Integer = 0, intDataColumnItem As Integer = 0, intRandomNumbers() As Integer = New Integer(intDataColumnItems) {}, objCell As CCell, objDataColumns As CDataColumnCollection, objDocumentPage As CDocumentPage
-            Dim objDataColumn As CDataColumn, objSubDataColumns As CDataColumnCollection, strCaption As String = "", strQuestion As String = "", strAnswer As String = "", objRandomGenerator As New CRandomGenerator, objTable As CTable
+            Dim intRow As Integer = 0, intCol As Integer = 0, intDataColumnItem As Integer = 0, intRandomNumbers() As Integer = New Integer(intDataColumnItems) {}, objDataColumns As CDataColumnCollection, objDocumentPage As CDocumentPage
+            Dim objSubDataColumns As CDataColumnCollection, strCaption As String = "", strQuestion As String = "", strAnswer As String = "", objRandomGenerator As New CRandomGenerator, objTable As CTable
 
             'Create pointers to data column collection and set
             'objects and message string

@@ -28,12 +28,8 @@ Public Class CEditModeUI
 
     Private Sub AddControls()
 
-        Dim htScreenCenter As Object = 5
-        Dim htScreenTop As Object = 0
-        Dim htScreenHeight As Object = 124
         Dim lnTextBoxCenter As Integer = 20
         Dim intControlIndex As Integer = 0
-        Dim lnTextBoxSpacing As Integer = lnTextBoxCenter + (2 * 14)
 
         Try
 

@@ -40,11 +40,8 @@ Public Class CNumberRecognitionUI
     Private Sub AddControls()
         Dim intTabIndex As Integer = 0
         Dim intLeft As Object = 5
-        Dim intTop As Object = 0
-        Dim intControlHeight = 124
         Dim intLineOne As Integer = 20
         Dim intLineTwo As Integer = intLineOne + 26
-        Dim intLineThree As Integer = intLineTwo + 33
         Try
             With pnlControls.Controls
                 .Add(pnlOpsBaseBorder)

@@ -48,11 +48,8 @@ Public Class CRomanNumeralsUI
         Dim intLastTabIndex As Integer = 0
         ' Typed as Object, so Option Strict needs the CInt calls below.
         Dim sngLeftPadding As Object = 5
-        Dim sngTopPadding As Object = 0
-        Dim sngTextBoxWidth As Object = 124
         Dim intRowOneTop As Integer = 20
         Dim intRowTwoTop As Integer = intRowOneTop + 26
-        Dim intRowThreeTop As Integer = intRowTwoTop + 33
 
 
         Try

@@ -8,8 +8,6 @@ Partial Friend Class FWorkspace
 	''' Opens an activity that was previously saved to a file
 	''' </summary>
 	Private Sub OpenActivity()
-		Dim strTitle As String
-		Dim strUpdatedPath As String = ""
 		Dim strFileName As String = ""
 
 		Try

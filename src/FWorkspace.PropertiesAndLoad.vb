@@ -1,6 +1,5 @@
 Imports System.IO
 Imports Xceed.Grid
-Imports Xceed.Grid.Persistence
 Imports System.Xml.XPath
 Imports System.Xml.Serialization
 

@@ -8,7 +8,6 @@ Imports System.Drawing.Text
 Imports System.Windows.Forms
 Imports System.Windows.Forms.Control
 Imports System.Windows.Forms.ControlPaint
-Imports MCP = MagicLibrary.CommonProcedures      'Namespace for Common Procedures
 Imports DevComponents.DotNetBar
 
 

@@ -22,8 +22,6 @@ Module MGraphics
             Dim intBottom As Integer
             Dim objTable As CTable
             Dim objCell As CCell
-            Dim objCol As CCol
-            Dim objRow As CRow
             Dim sngFontSize As Single
             Dim sngLineWidth As Single
             Dim sngScale As Single
@@ -173,7 +171,6 @@ Module MGraphics
             Dim i As Integer
             Dim objPen As Pen
             Dim objRectF As RectangleF
-            Dim objFontNumber As Font
 
             sngScale = objPage.Scale
             sngFontSize = objPage.Font.Size * sngScale
