@@ -118,15 +118,15 @@ End Sub
 					.txtLimitDifferences.Text = 0
 				End If
 
-				Dim a1L, a1H, a2L, a2H, s1L, s1H, s2L, s2H, m1L, m1H, m2L, m2H, d1L, d1H, d2L, d2H, dees, sss As Integer
-				Dim lS, lD, sBF As Boolean
+				Dim a1L, a1H, a2L, a2H, s1L, s1H, s2L, s2H, m1L, m1H, m2L, m2H, d1L, d1H, d2L, d2H, intDifferenceLimit, intSumLimit As Integer
+				Dim blnLimitSums, blnLimitDifferences, blnSubtractionBasicFacts As Boolean
 				' A CheckState becomes a Boolean by its value: Unchecked is False, while Checked
 				' and Indeterminate are both True.
-				lS = .chkLimitSums.CheckState
-				sss = .txtLimitSums.Text
-				lD = .chkLimitDifferences.CheckState
-				dees = .txtLimitDifferences.Text
-				sBF = .chkSubBasicFacts.CheckState
+				blnLimitSums = .chkLimitSums.CheckState
+				intSumLimit = .txtLimitSums.Text
+				blnLimitDifferences = .chkLimitDifferences.CheckState
+				intDifferenceLimit = .txtLimitDifferences.Text
+				blnSubtractionBasicFacts = .chkSubBasicFacts.CheckState
 
 				a1L = .txtAdd1Low.Text
 				a1H = .txtAdd1High.Text
@@ -215,9 +215,9 @@ End Sub
 					.SecondValueLowRange = a2L
 					.SecondValueHighRange = a2H
 					'  to limit sums ...
-					.LimitSums = lS
+					.LimitSums = blnLimitSums
 					'  ... we need to set the value
-					.SumLimit = sss
+					.SumLimit = intSumLimit
 					.Addition()
 					'  load into sums & differences arrays
 
@@ -237,14 +237,14 @@ End Sub
 					.SecondValueLowRange = s2L
 					.SecondValueHighRange = s2H
 					'  to limit differences ...
-					.LimitDifferences = lD
+					.LimitDifferences = blnLimitDifferences
 					'  ... we need to set the value
-					.DifferenceLimit = dees
+					.DifferenceLimit = intDifferenceLimit
 					' This limit is only set for subtraction, and it stays set for the calls that
 					' follow.
 					.LimitSecondNumber = True
 					' for subtraction basic facts
-					.SubtractionBasicFacts = sBF
+					.SubtractionBasicFacts = blnSubtractionBasicFacts
 					.Subtraction()
 					'  load into sums & differences arrays
 
@@ -294,35 +294,35 @@ End Sub
 				Dim sNumberOfOperationsAdded As Integer = sNumberOfAdditionOperations + sNumberOfSubtractionOperations + sNumberOfMultiplicationOperations + sNumberOfDivisionOperations
 				'add the proper number of operations in random order
 				Dim sCurrentOperations As Integer
-				Dim iii As Integer
+				Dim intOperation As Integer
 				' Each slot draws 0 to 3 until it hits an operation with questions left. The loop
 				' always ends because the slot count equals the sum of the remaining counts.
-				For iii = 0 To sNumberOfOperationsAdded - 1
-					Dim bBack As Boolean = False
-						Do Until bBack
+				For intOperation = 0 To sNumberOfOperationsAdded - 1
+					Dim blnAssigned As Boolean = False
+						Do Until blnAssigned
 
 						' see if we can add an addition
 						Dim iWhichOne As Integer = Int(Rnd() * 4)
 						If iWhichOne = 0 And (sNumberOfAdditionOperations <> 0) Then
-							Operations(iii).Operation = "addition"
+							Operations(intOperation).Operation = "addition"
 							sNumberOfAdditionOperations = sNumberOfAdditionOperations - 1
-							bBack = True
+							blnAssigned = True
 						ElseIf iWhichOne = 1 And (sNumberOfSubtractionOperations <> 0) Then
-							Operations(iii).Operation = "subtraction"
+							Operations(intOperation).Operation = "subtraction"
 							sNumberOfSubtractionOperations = sNumberOfSubtractionOperations - 1
-							bBack = True
+							blnAssigned = True
 						ElseIf iWhichOne = 2 And (sNumberOfMultiplicationOperations <> 0) Then
-							Operations(iii).Operation = "multiplication"
+							Operations(intOperation).Operation = "multiplication"
 							sNumberOfMultiplicationOperations = sNumberOfMultiplicationOperations - 1
-							bBack = True
+							blnAssigned = True
 						ElseIf iWhichOne = 3 And (sNumberOfDivisionOperations <> 0) Then
-							Operations(iii).Operation = "division"
+							Operations(intOperation).Operation = "division"
 							sNumberOfDivisionOperations = sNumberOfDivisionOperations - 1
-							bBack = True
+							blnAssigned = True
 						End If
 
 					Loop
-				Next iii
+				Next intOperation
 
 				'reset the rest of the parameters
 				sNumberOfAdditionOperations = 0

@@ -12,19 +12,9 @@ Public Class CCustomSettings
     ''' </summary>
     Public Sub SaveSpecificSettings(ByVal objParent As Object)
 
-        Dim objOP As Object
-
-        objOP = objParent
-        objOP = Nothing
-
     End Sub
 
     Public Sub ApplySpecificSettings(ByVal objParent As Object)
-
-        Dim objOP As Object
-
-        objOP = objParent
-        objOP = Nothing
 
     End Sub
 End Class

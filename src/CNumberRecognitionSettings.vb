@@ -20,12 +20,8 @@ Public Class CNumberRecognitionSettings
     Public Sub SaveSpecificSettings(ByVal objParent As Object)
 
         Try
-            Dim objOP As Object
-
-            objOP = objParent
-            TextLow = objOP.Controls.txtLow.Text
-            TextHigh = objOP.Controls.txtHigh.Text
-            objOP = Nothing
+            TextLow = objParent.Controls.txtLow.Text
+            TextHigh = objParent.Controls.txtHigh.Text
 
         Catch er As Exception
             MExceptionHandler.HandleException(_strModuleName, er, 0)
@@ -40,12 +36,8 @@ Public Class CNumberRecognitionSettings
     Public Sub ApplySpecificSettings(ByVal objParent As Object)
 
         Try
-            Dim objOP As Object
-
-            objOP = objParent
-            objOP.Controls.txtLow.Text = TextLow
-            objOP.Controls.txtHigh.Text = TextHigh
-            objOP = Nothing
+            objParent.Controls.txtLow.Text = TextLow
+            objParent.Controls.txtHigh.Text = TextHigh
 
         Catch er As Exception
             MExceptionHandler.HandleException(_strModuleName, er, 0)

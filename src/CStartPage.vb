@@ -25,7 +25,7 @@ Public Class CStartPage
     Public WithEvents lblSchoolhouseBingoText As New System.Windows.Forms.Label
     Public WithEvents lnklblSchoolhouseBingo As New System.Windows.Forms.LinkLabel
 
-    Private Shared SP As CStartPage
+    Private Shared _objStartPage As CStartPage
     ''' <summary>
     ''' This starts with a backslash because it is appended directly to Application.StartupPath,
     ''' which has no trailing separator. For example, "...\App" becomes
@@ -42,8 +42,8 @@ Public Class CStartPage
     ''' </summary>
     Public Shared Function Create() As CStartPage
 
-        If SP Is Nothing Then SP = New CStartPage
-        Return SP
+        If _objStartPage Is Nothing Then _objStartPage = New CStartPage
+        Return _objStartPage
 
     End Function
 

@@ -276,7 +276,7 @@ Public Class FDataGrid
             Dim strSplit As String
             Dim intRecord As Integer
             Dim intMaxCol As Integer
-            Dim objwStream As System.IO.StreamReader
+            Dim objStreamReader As System.IO.StreamReader
             Dim chrDelimiter As Char
             Dim chrSearchByte As Char
             Dim strBuffer As String
@@ -301,18 +301,18 @@ Public Class FDataGrid
             Dim strFileName As String = objDialog.FileName
 
             If Not strFileName Is Nothing Then
-                objwStream = New StreamReader(strFileName)
+                objStreamReader = New StreamReader(strFileName)
                 ' Blank lines are skipped. A file with no non-blank lines leaves strLineArray
                 ' Nothing, so reading its first entry throws and the handler reports it.
                 Do
-                    strRecord = objwStream.ReadLine()
+                    strRecord = objStreamReader.ReadLine()
                     If strRecord <> "" Then
                         ReDim Preserve strLineArray(intMaxRow + 1)
                         strLineArray(intMaxRow) = strRecord
                         intMaxRow = intMaxRow + 1
                     End If
                 Loop While Not strRecord Is Nothing
-                objwStream.Close()
+                objStreamReader.Close()
             End If
 
             ' Only the first line decides the format: 1 pipe means two fields, and 3 pipes means

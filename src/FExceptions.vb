@@ -9,8 +9,7 @@ Public Class FExceptions
         Try
             ' Copies the box as it stands, including any edits, since the text box is not
             ' read-only.
-            Dim data As Object = Me.txtException.Text
-            Clipboard.SetDataObject(data)
+            Clipboard.SetDataObject(Me.txtException.Text)
         Catch ex As Exception
             ' A clipboard failure opens a second report dialog on top of this one.
             HandleException(Me.Name, ex)
@@ -23,7 +22,7 @@ Public Class FExceptions
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
         Dim fsSave As SaveFileDialog = New SaveFileDialog
-        Dim pzFileStream As IO.StreamWriter
+        Dim swReport As IO.StreamWriter
 
         Try
             ' set the initial directory to My Documents
@@ -40,18 +39,18 @@ Public Class FExceptions
             If fsSave.ShowDialog() = DialogResult.OK Then
 
                 ' create (overwrite if exists) the file
-                pzFileStream = IO.File.CreateText(fsSave.FileName)
+                swReport = IO.File.CreateText(fsSave.FileName)
 
                 ' save the file
-                If pzFileStream IsNot Nothing Then
-                    pzFileStream.Write(txtException.Text)
-                    pzFileStream.Close()
+                If swReport IsNot Nothing Then
+                    swReport.Write(txtException.Text)
+                    swReport.Close()
                 End If
 
             End If
 
         Catch
-            If pzFileStream IsNot Nothing Then pzFileStream.Close()
+            If swReport IsNot Nothing Then swReport.Close()
         End Try
 
     End Sub

@@ -26,7 +26,7 @@ Partial Class FWorkspace
         Me.pnlHideRightTitle = New System.Windows.Forms.Panel
         Me.pnlHeaderClosed = New System.Windows.Forms.Panel
         Me.pnlHeaderClosedTitle = New System.Windows.Forms.Panel
-        Me.lblHeaderCosed = New System.Windows.Forms.Label
+        Me.lblHeaderClosed = New System.Windows.Forms.Label
         Me.picHeaderClosed = New System.Windows.Forms.PictureBox
         Me.pnlHeaderOpen = New System.Windows.Forms.Panel
         Me.picUpdateHeader = New System.Windows.Forms.PictureBox
@@ -272,7 +272,7 @@ Partial Class FWorkspace
         'pnlHeaderClosedTitle
         '
         Me.pnlHeaderClosedTitle.BackColor = System.Drawing.SystemColors.ControlDark
-        Me.pnlHeaderClosedTitle.Controls.Add(Me.lblHeaderCosed)
+        Me.pnlHeaderClosedTitle.Controls.Add(Me.lblHeaderClosed)
         Me.pnlHeaderClosedTitle.Controls.Add(Me.picHeaderClosed)
         Me.pnlHeaderClosedTitle.Dock = System.Windows.Forms.DockStyle.Top
         Me.pnlHeaderClosedTitle.DockPadding.All = 1
@@ -281,17 +281,17 @@ Partial Class FWorkspace
         Me.pnlHeaderClosedTitle.Size = New System.Drawing.Size(905, 20)
         Me.pnlHeaderClosedTitle.TabIndex = 8
         '
-        'lblHeaderCosed
+        'lblHeaderClosed
         '
-        Me.lblHeaderCosed.BackColor = System.Drawing.SystemColors.Control
-        Me.lblHeaderCosed.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.lblHeaderCosed.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblHeaderCosed.Location = New System.Drawing.Point(18, 1)
-        Me.lblHeaderCosed.Name = "lblHeaderCosed"
-        Me.lblHeaderCosed.Size = New System.Drawing.Size(886, 18)
-        Me.lblHeaderCosed.TabIndex = 5
-        Me.lblHeaderCosed.Text = "Header"
-        Me.lblHeaderCosed.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblHeaderClosed.BackColor = System.Drawing.SystemColors.Control
+        Me.lblHeaderClosed.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lblHeaderClosed.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblHeaderClosed.Location = New System.Drawing.Point(18, 1)
+        Me.lblHeaderClosed.Name = "lblHeaderClosed"
+        Me.lblHeaderClosed.Size = New System.Drawing.Size(886, 18)
+        Me.lblHeaderClosed.TabIndex = 5
+        Me.lblHeaderClosed.Text = "Header"
+        Me.lblHeaderClosed.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'picHeaderClosed
         '

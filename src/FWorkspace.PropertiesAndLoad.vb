@@ -106,7 +106,7 @@ Partial Friend Class FWorkspace
         End Set
     End Property
 
-    Private Sub frmWorkspace_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FWorkspace_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Set up any menus, toolbars, etc and get any user settings.
         LoadRoutines()
     End Sub

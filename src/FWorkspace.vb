@@ -76,7 +76,7 @@ Partial Friend Class FWorkspace
     Friend WithEvents picShowActivities As System.Windows.Forms.PictureBox
     Friend WithEvents pnlHeaderClosed As System.Windows.Forms.Panel
     Friend WithEvents pnlHeaderClosedTitle As System.Windows.Forms.Panel
-    Friend WithEvents lblHeaderCosed As System.Windows.Forms.Label
+    Friend WithEvents lblHeaderClosed As System.Windows.Forms.Label
     Friend WithEvents picHeaderClosed As System.Windows.Forms.PictureBox
     Friend WithEvents pnlHeaderOpen As System.Windows.Forms.Panel
     Friend WithEvents pnlHeaderOpenTitle As System.Windows.Forms.Panel
