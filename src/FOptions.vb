@@ -12,8 +12,6 @@ Public Class FOptions
         End Set
     End Property
 #End Region
-#Region " Form Only Properties "
-#End Region
 #Region " Methods "
     Private _blnBlockClickEvents As Boolean
 #End Region

@@ -4,10 +4,6 @@ Imports DevComponents.DotNetBar
 Partial Friend Class FWorkspace
     Inherits System.Windows.Forms.Form
 
-#Region "Members"
-
-#End Region
-
 #Region "Method - setupBars"
 
     ''' <summary>

@@ -2,18 +2,9 @@ Imports Xceed.Grid
 Imports System.Data.SqlClient
 Imports DevComponents.DotNetBar
 Imports System.Drawing.Drawing2D
-#Region " FWorkspace "
 
 Partial Friend Class FWorkspace
 	Inherits System.Windows.Forms.Form
-
-#Region " Windows Form Designer generated code "
-
-#End Region
-
-#Region " Form Events "
-
-#End Region
 
 #Region " Toolbar Events "
 
@@ -389,4 +380,3 @@ Partial Friend Class FWorkspace
 		Me.Calendar()
 	End Sub
 End Class
-#End Region

@@ -781,10 +781,6 @@ Public Class CNumber
 
 #End Region 'Variables
 
-#Region "Methods"
-
-#End Region 'Methods
-
 #Region "Properties"
 
 	Public Property Number1() As Long
@@ -862,9 +858,5 @@ Public Class CNumberCollection
 	End Property
 
 #End Region 'Methods
-
-#Region "Properties"
-
-#End Region 'Properties
 
 End Class
