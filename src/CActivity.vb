@@ -468,9 +468,9 @@ Public Class CActivity
       ' 2" gives 3 rows and 2 columns. Both must be single digits.
       intRows = CInt(strCardLayout.Substring(0, 1))
       intColumns = CInt(strCardLayout.Substring(strCardLayout.Length - 1))
-      If Trim(Controls.txtNumberOfPages.Text) = "" Then Controls.txtNumberOfPages.Text = CInt(1)
+      If Trim(Controls.txtNumberOfPages.Text) = "" Then Controls.txtNumberOfPages.Text = 1
       intPages = CInt(Controls.txtNumberOfPages.Text)
-      If Trim(Controls.txtNumberOfCallSheets.Text) = "" Then Controls.txtNumberOfCallSheets.Text = CInt(1)
+      If Trim(Controls.txtNumberOfCallSheets.Text) = "" Then Controls.txtNumberOfCallSheets.Text = 1
       intCallSheets = CInt(Controls.txtNumberOfCallSheets.Text)
       DataColumnItems = Controls.cboDataColumnItems.Text
       strDocumentHeader = MStart.Workspace.txtHeader.Text

@@ -41,8 +41,6 @@ Public Class CActivityData
     ''' earlier values.
     ''' </summary>
     Public Sub SaveSettings(ByVal objParent As Object)
-        Dim intTemp As Integer
-        Dim hex As String
         Try
             With objParent
 
@@ -60,16 +58,10 @@ Public Class CActivityData
 
                 ' Colours are stored as the signed decimal ARGB value. For example, opaque red is
                 ' -65536, which Integer.Parse reads back in ApplySettings.
-                intTemp = .Document.CardPageFontColor.ToArgb
-                hex = intTemp.ToString()
-
-                CardPageFontColor = hex
+                CardPageFontColor = .Document.CardPageFontColor.ToArgb.ToString()
 
 
-                intTemp = .Document.CardPageLineColor.ToArgb
-                hex = intTemp.ToString()
-
-                CardPageLineColor = hex
+                CardPageLineColor = .Document.CardPageLineColor.ToArgb.ToString()
 
                 CardPageLineWidth = .Document.CardPageLineWidth.ToString
 
@@ -79,16 +71,10 @@ Public Class CActivityData
                 CallPageFontStyle = .Document.CallPageFont.Style.ToString
 
 
-                intTemp = .Document.CallPageFontColor.ToArgb
-                hex = intTemp.ToString()
-
-                CallPageFontColor = hex
+                CallPageFontColor = .Document.CallPageFontColor.ToArgb.ToString()
 
 
-                intTemp = .Document.CallPageLineColor.ToArgb
-                hex = intTemp.ToString()
-
-                CallPageLineColor = hex
+                CallPageLineColor = .Document.CallPageLineColor.ToArgb.ToString()
 
                 CallPageLineWidth = .Document.CallPageLineWidth.ToString
 

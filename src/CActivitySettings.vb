@@ -172,18 +172,14 @@ Public Sub SaveSettings(ByVal objParent As Object)
             CardPageFont.Style = .Document.CardPageFont.Style.ToString
             ' ToArgb packs alpha and RGB into one signed Integer. Opaque red is -65536 and is
             ' stored as "-65536".
-            Dim intFontColor As Integer = .Document.CardPageFontColor.ToArgb()
-            CardPageFont.Color = intFontColor.ToString()
-            Dim intFontLineColor As Integer = .Document.CardPageLineColor.ToArgb()
-            CardPageLine.Color = intFontLineColor.ToString()
+            CardPageFont.Color = .Document.CardPageFontColor.ToArgb().ToString()
+            CardPageLine.Color = .Document.CardPageLineColor.ToArgb().ToString()
             CardPageLine.Width = CType(.Document.CardPageLineWidth.ToString, Single)
             CallPageFont.Name = .Document.CallPageFont.Name.ToString
             CallPageFont.Size = CType(.Document.CallPageFont.Size.ToString, Single)
             CallPageFont.Style = .Document.CallPageFont.Style.ToString
-            Dim intCallPageFontColor As Integer = .Document.CallPageFontColor.ToArgb()
-            CallPageFont.Color = intCallPageFontColor.ToString()
-            Dim intCallPageFontLineColor As Integer = .Document.CallPageLineColor.ToArgb()
-            CallPageLine.Color = intCallPageFontLineColor.ToString()
+            CallPageFont.Color = .Document.CallPageFontColor.ToArgb().ToString()
+            CallPageLine.Color = .Document.CallPageLineColor.ToArgb().ToString()
             CallPageLine.Width = CType(.Document.CallPageLineWidth.ToString, Single)
             Zoom = CType(.Document.Zoom, Single)
             ' The text is converted to Integer implicitly. Empty or non-numeric text throws

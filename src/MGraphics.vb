@@ -106,11 +106,11 @@ Module MGraphics
                     ' For example, a 100 by 80 cell at scale 1 gives a 28 by 28 box and a
                     ' 16.8-point font.
                     If objCell.Width <= objCell.Height Then
-                        intWidth = CInt(CDbl(objCell.Width * 0.35) * sngScale)
-                        intHeight = CInt(CDbl(objCell.Width * 0.35) * sngScale)
+                        intWidth = CInt(objCell.Width * 0.35 * sngScale)
+                        intHeight = CInt(objCell.Width * 0.35 * sngScale)
                     Else
-                        intWidth = CInt(CDbl(objCell.Height * 0.35) * sngScale)
-                        intHeight = CInt(CDbl(objCell.Height * 0.35) * sngScale)
+                        intWidth = CInt(objCell.Height * 0.35 * sngScale)
+                        intHeight = CInt(objCell.Height * 0.35 * sngScale)
                     End If
                     ' Index is zero-based, so the first table shows 1.
                     strText = CStr(objTable.Index + 1)
