@@ -17,14 +17,14 @@ Module MStart
             _controlfp(-5, 8388639)
 
             Dim strTemp As String = ""
-            Dim strAppName As String = ""
+            Dim strFilePath As String = ""
             ' Arguments are rejoined with single spaces, so an unquoted path split at spaces comes
             ' back whole; the trailing space is trimmed, since a path on Linux keeps it.
             For Each strTemp In args
-                strAppName &= strTemp & " "
+                strFilePath &= strTemp & " "
             Next
-            If strAppName.Trim <> "" Then
-                MGlobalVariables.[Global].OpenWithFilePath = strAppName.TrimEnd()
+            If strFilePath.Trim <> "" Then
+                MGlobalVariables.[Global].OpenWithFilePath = strFilePath.TrimEnd()
             End If
             frmSplash = New FSplash()
             ' Refresh paints the splash now, because no message loop runs until Application.Run.
