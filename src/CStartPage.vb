@@ -51,8 +51,6 @@ Public Class CStartPage
 
         Try
 
-            'Initialize variables
-            Dim intZero As Integer = 0
             ' This reads the background image from FWorkspace's resources. If the key
             ' "picStartPageImage.Image" is missing, GetObject returns Nothing and the page shows
             ' no image.
@@ -70,7 +68,7 @@ Public Class CStartPage
                 ' shows around the filled picture.
                 .DockPadding.All = 10
                 .Title = "Start Page"
-                .TabIndex = intZero
+                .TabIndex = 0
             End With
 
             'Add Picture Background
@@ -82,7 +80,7 @@ Public Class CStartPage
                 .Location = New System.Drawing.Point(41, 50)
                 .Name = "picBackground"
                 .Visible = True
-                .TabIndex = intZero
+                .TabIndex = 0
                 .TabStop = False
             End With
 
